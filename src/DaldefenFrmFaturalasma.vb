@@ -1,0 +1,587 @@
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraEditors.Controls
+Imports DaldefenDataModel
+Imports DaldefenDataModel.IFatura
+Imports DaldefenEnums
+Imports DaldefenInterface.ISqlModule
+Imports DaldefenInterface.DaldefenIGeneral
+Imports DaldefenInterface.DaldefenIMasterEntities
+Imports DaldefenInterface.DaldefenIMesaj
+Imports DaldefenInterface.DaldefenITable
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Turns the selected sales orders or delivery notes of one customer into a single invoice. The
+''' constructor loads and checks the records, and the save button writes the invoice inside one
+''' transaction.
+''' </summary>
+Public Class DaldefenFrmFaturalasma
+
+    ''' <summary>
+    ''' These numeric values are stored on the invoice as Master.Kaynak and passed to the fiş type
+    ''' list, so they must not be renumbered.
+    ''' </summary>
+    Enum FatModul As Integer
+        Siparis = 17
+        Irsaliye = 6
+        SatinAlma = 43
+    End Enum
+    Private References As List(Of Integer)
+    Private SirKet As String
+
+    Private Baglan As SqlConnection
+    Private FisTable As New DataTable
+    Private HarTable As New DataTable
+    Private Msg As New DaldefenIMesaj
+    Private DefaultFisTip As Integer
+
+    Private Modul As FatModul
+    ''' <summary>
+    ''' Comma-separated list of the selected reference numbers, used in the IN clause. For example,
+    ''' references 12, 15 and 20 give "12,15,20".
+    ''' </summary>
+    Private InRef As String = ""
+
+    Sub New(_references As List(Of Integer), Connection As SqlConnection, mdl As FatModul, _Sirket As String, _DefaultFisTip As Integer)
+
+        ' Bu çağrı, tasarımcı için gereklidir.
+        InitializeComponent()
+
+        ' InitializeComponent() çağrısından sonra başlangıç işlemlerini ekleyin.
+        References = _references
+        SirKet = _Sirket
+        ' A new connection is built from the caller's connection string. Opening, closing and the
+        ' transaction here therefore never touch the caller's connection.
+        Baglan = New SqlConnection(Connection.ConnectionString)
+        Modul = mdl
+        DefaultFisTip = _DefaultFisTip
+        Info(mdl)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the selected headers, checks that they can be invoiced together and fills the form
+    ''' defaults. Any failure shows a message and closes the form.
+    ''' </summary>
+    Sub Info(mdl As FatModul)
+        Try
+            For Each i In References
+                InRef = InRef & i.ToString & ","
+            Next
+            ' Drops the trailing comma left by the loop, so "12,15,20," becomes "12,15,20".
+            If InRef.EndsWith(",") Then InRef = InRef.Substring(0, InRef.Length - 1)
+            Dim FisTbl As String = ""
+            Dim HarTbl As String = ""
+            Dim FisFlagField As String = ""
+            Dim FisRefField As String = ""
+            Dim CarField As String = ""
+            Dim EFlagField As String = ""
+            Dim TopDetay As String = ""
+            Dim Ozkod1Field As String = ""
+            Dim Ozkod2Field As String = ""
+            Dim Ozkod3Field As String = ""
+            Dim Acklm1Field As String = ""
+            Dim Acklm2Field As String = ""
+            Dim Acklm3Field As String = ""
+            Dim FatRefField As String = ""
+
+            Select Case mdl
+                Case FatModul.Siparis
+                    FisFlagField = "SIPFISKARSILAFLAG"
+                    FisTbl = "SIPFIS"
+                    FisRefField = "SIPFISREFNO"
+                    CarField = "SIPFISCARKOD"
+                    EFlagField = "SIPFISGCFLAG"
+                    TopDetay = "SIPFISGENTOPLAM"
+                    Ozkod1Field = "SIPFISOZKOD1"
+                    Ozkod2Field = "SIPFISOZKOD2"
+                    Ozkod3Field = "SIPFISOZKOD3"
+                    Acklm1Field = "SIPFISACIKLAMA1"
+                    Acklm2Field = "SIPFISACIKLAMA2"
+                    Acklm3Field = "SIPFISACIKLAMA3"
+                    FatRefField = "SIPFISFATREFNO"
+                Case FatModul.Irsaliye
+                    FisFlagField = "IRSFISFATKONT"
+                    FisTbl = "IRSFIS"
+                    FisRefField = "IRSFISREFNO"
+                    CarField = "IRSFISCARKOD"
+                    EFlagField = "IRSFISGCFLAG"
+                    TopDetay = "IRSFISGENTOPLAM"
+                    Ozkod1Field = "IRSFISOZKOD1"
+                    Ozkod2Field = "IRSFISOZKOD2"
+                    Ozkod3Field = "IRSFISOZKOD3"
+                    Acklm1Field = "IRSFISACIKLAMA1"
+                    Acklm2Field = "IRSFISACIKLAMA2"
+                    Acklm3Field = "IRSFISACIKLAMA3"
+                    FatRefField = "IRSFISFATREFNO"
+            End Select
+
+            ' Opening a SqlConnection that is already open throws, so it is closed first.
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Baglan.Open()
+            Dim cmd As New SqlCommand
+            cmd.Connection = Baglan
+            Dim dr As SqlDataReader
+            Dim da As New SqlDataAdapter(cmd)
+            cmd.CommandText = "select * from " & FisTbl & " " & vbCrLf &
+                              "WHERE " & FisRefField & " IN (" & InRef & ") AND " & FisFlagField & "=1 AND " & FatRefField & "=0"
+            FisTable.Rows.Clear()
+            da.Fill(FisTable)
+            ' Only headers whose flag field is 1 and whose invoice reference is 0 are loaded, so
+            ' records that are already invoiced drop out. If none remain, the form closes.
+            If FisTable.Rows.Count = 0 Then Msg.Mesaj("Faturalaşacak Kayıt Bulunamadı ...", True) : Me.Close() : Exit Sub
+            ' The first row sets the customer and the in/out direction that every other row must
+            ' match. A single mismatch aborts the whole form rather than skipping that row.
+            Dim Carb As String = FisTable(0)(CarField)
+            Dim Tip As IEnum.Enums.EtaGcFlag = FisTable(0)(EFlagField)
+            Dim Toplam As Decimal
+            For i = 0 To FisTable.Rows.Count - 1
+                If Carb.Trim <> FisTable(i)(CarField).ToString.Trim Then
+                    Msg.Mesaj("Carileri Farklı Fiş Seçimi Yapılmış ...", True) : Me.Close() : Exit Sub
+                End If
+                If Tip <> FisTable(i)(EFlagField).ToString.Trim Then
+                    Msg.Mesaj("Alış / Satış Fişleri Toplu Faturalama Yapılamaz ...", True) : Me.Close() : Exit Sub
+                End If
+                Toplam += CDec(FisTable(i)(TopDetay))
+            Next
+            '----------Fiş Bilgileri---------------
+            If DefaultFisTip <> 0 Then
+                txtFatFisTip.Text = DefaultFisTip
+            Else
+                If Tip = 2 Then
+                    txtFatFisTip.Text = 3
+                Else
+                    txtFatFisTip.Text = 1
+                End If
+            End If
+            txtTarih.EditValue = Now
+            ' Special codes and notes are copied from the first selected header only.
+            txtOzKod1.Text = FisTable(0)(Ozkod1Field)
+            txtOzKod2.Text = FisTable(0)(Ozkod2Field)
+            txtOzKod3.Text = FisTable(0)(Ozkod3Field)
+            txtAciklama.Text = FisTable(0)(Acklm1Field)
+            txtAciklama2.Text = FisTable(0)(Acklm2Field)
+            txtAciklama3.Text = FisTable(0)(Acklm3Field)
+            txtCarKod.Text = Carb
+
+
+            '--------Cari Bilgileri--------------
+            cmd.CommandText = "select * FROM CARKART WHERE CARKOD=@CarKod"
+            ' The @CarKod parameter stays on the command and is reused by the KIMLIKLER query
+            ' below.
+            cmd.Parameters.AddWithValue("@CarKod", Carb)
+            dr = cmd.ExecuteReader
+            If dr.Read Then
+                txtCarUnvan.Text = dr("CARUNVAN").ToString.Trim
+                txtVerDaire.Text = dr("CARVERDAIRE").ToString.Trim
+                txtVerHesNo.Text = dr("CARVERHESNO").ToString.Trim
+                ' CAREFATFLAG 1 selects document type 1 and any other value selects 2. Sending
+                ' method is always preset to 2.
+                If CDbl(dr("CAREFATFLAG").ToString.Trim) = 1 Then
+                    txtBelgeTipi.EditValue = 1
+                Else
+                    txtBelgeTipi.EditValue = 2
+                End If
+                txtGonderimSekli.EditValue = 2
+                ' The designer leaves the due date empty, so it is always set here. It uses the
+                ' customer's CARMUAFGUN days from now, or 105 days when that is zero. For example,
+                ' CARMUAFGUN = 30 puts the due date 30 days after today.
+                If txtVadeTarihi.EditValue Is Nothing Then
+                    Dim gun As Integer = dr("CARMUAFGUN").ToString
+                    If gun <> 0 Then
+                        txtVadeTarihi.EditValue = Now.AddDays(gun)
+                    Else
+                        txtVadeTarihi.EditValue = Now.AddDays(105)
+                    End If
+                End If
+                dr.Close()
+                cmd.CommandText = "SELECT KIMMERNISNO FROM KIMLIKLER WHERE KIMKOD=@CarKod"
+                dr = cmd.ExecuteReader
+                ' The identity number is filled only when a KIMLIKLER row exists; otherwise the
+                ' field stays empty.
+                If dr.Read Then
+                    txtTcKimlikNo.Text = dr("KIMMERNISNO").ToString.Trim
+                    dr.Close()
+                Else
+                    dr.Close()
+                End If
+
+            Else
+                dr.Close()
+                Msg.Mesaj(Carb & " Nolu Cari Kart Bulunamadı ...", True) : Me.Close() : Exit Sub
+            End If
+            ' The lookups get their data sources after EditValue is set. The preset ids show their
+            ' names once the sources are bound.
+            txtBelgeTipi.Properties.DataSource = IEnum.Enums.EFaturaTipiTable
+            txtBelgeTipi.Properties.ValueMember = "id"
+            txtBelgeTipi.Properties.DisplayMember = "name"
+            txtGonderimSekli.Properties.DataSource = IEnum.Enums.GonderiSekliTable
+            txtGonderimSekli.Properties.ValueMember = "id"
+            txtGonderimSekli.Properties.DisplayMember = "name"
+        Catch ex As Exception
+            Msg.Hata(ex)
+            Me.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Re-checks the orders, asks for confirmation, creates the invoice and marks the orders as
+    ''' invoiced, all in one transaction.
+    ''' </summary>
+    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
+        Try
+            If txtFatFisTip.Text.Trim = "" Then Msg.Mesaj("Lütfen Fiş Tipi Seçiniz ...", True) : Exit Sub
+            If txtTarih.EditValue Is Nothing Then txtTarih.EditValue = Now
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Baglan.Open()
+
+            Dim cmd As New SqlCommand
+            cmd.Connection = Baglan
+            Dim dr As SqlDataReader = Nothing
+
+            ' Orders are checked again because another user may have invoiced one after this form
+            ' loaded. Only the order module is checked.
+            For Each items In References
+                Select Case Modul
+                    Case FatModul.SatinAlma
+                    Case FatModul.Siparis
+                        cmd.CommandText = "SELECT SIPFISFATFLAG,SIPFISIRSFLAG FROM SIPFIS WITH(NOLOCK) WHERE SIPFISREFNO='" & items & "'"
+                        dr = cmd.ExecuteReader
+                        If dr.Read Then
+                            If dr("SIPFISFATFLAG").ToString = "1" Then
+                                Msg.Mesaj("Faturalaşmış Sipariş Yeniden Faturalandırılamaz ...", True)
+                                If Baglan.State = ConnectionState.Open Then Baglan.Close()
+                                Exit Sub
+                            End If
+                            dr.Close()
+                        Else
+                            dr.Close()
+                        End If
+                End Select
+            Next
+            ' Anything other than OK stops here, before the transaction starts.
+            If Msg.Sor("Faturalama İşlemini Başlatmak İstediğinizden Emin misiniz ...", False) = Windows.Forms.DialogResult.OK Then
+            Else
+                Exit Sub
+            End If
+            ' Every command from here on runs on trn. An error anywhere rolls back the invoice and
+            ' the order flags together.
+            Dim trn As SqlTransaction = Baglan.BeginTransaction
+            cmd.Transaction = trn
+            Dim da As New SqlDataAdapter
+            Try
+                ' The invoice writer receives the same command object, which already carries the
+                ' transaction.
+                Dim efat As New DaldefenIEtaInsert(cmd, SirKet, MasterName, KulKod)
+                Dim FaturaModels As New List(Of FaturaModel)
+                Dim FaturaHarcets As New List(Of FaturaHareket)
+                Dim FaturaResult As New List(Of FaturaResult)
+                ' HarTable collects lines from every reference. Lines are grouped per order, so
+                ' the same product in two orders stays as two invoice lines.
+                For Each i In References
+                    da.SelectCommand = cmd
+                    Select Case Modul
+                        Case FatModul.SatinAlma
+                        Case FatModul.Siparis
+                            ' Within one order, lines with the same code type, product, name, unit
+                            ' and notes are merged. Quantities and amounts are summed and other
+                            ' columns take MAX. For example, lines of 5 at price 10 and 3 at price
+                            ' 12 become one line of 8 at price 12.
+                            cmd.CommandText = "select SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,
+SUM(SIPHARMIKTAR) SIPHARMIKTAR,
+SUM(SIPHARMIKTAR2) SIPHARMIKTAR2,
+SUM(SIPHARMIKTAR3) SIPHARMIKTAR3,
+SUM(SIPHARMIKTAR4) SIPHARMIKTAR4,
+SUM(SIPHARMIKTAR5) SIPHARMIKTAR5,
+MAX(SIPHARFIYAT) AS SIPHARFIYAT,
+SIPHARACIKLAMA,SIPHARACIKLAMA1,SIPHARACIKLAMA2,SIPHARACIKLAMA3,
+MAX(SIPHARBARKOD) AS SIPHARBARKOD,
+MAX(SIPHARBENZERKOD) AS SIPHARBENZERKOD,
+MAX(SIPHAROZDESKOD) AS SIPHAROZDESKOD,'' AS SIPHAROZKOD,
+MAX(SIPHARDEPOKOD) AS SIPHARDEPOKOD,
+MAX(SIPHARPARTINO) AS SIPHARPARTINO,
+MAX(SIPHARDOVKOD) AS SIPHARDOVKOD,
+MAX(SIPHARKDVYUZ) AS SIPHARKDVYUZ,
+MAX(SIPHARMASMER) AS SIPHARMASMER,
+MAX(SIPHARISKYUZ1) AS SIPHARISKYUZ1,
+MAX(SIPHARISKYUZ2) AS SIPHARISKYUZ2,
+MAX(SIPHARISKYUZ3) AS SIPHARISKYUZ3,
+MAX(SIPHARISKYUZ4) AS SIPHARISKYUZ4,
+MAX(SIPHARISKYUZ5) AS SIPHARISKYUZ5,
+MAX(SIPHARFIYTIP) AS SIPHARFIYTIP,
+MAX(SIPHAREBTAGR) AS SIPHAREBTAGR,
+MAX(SIPHAREBTBOY) AS SIPHAREBTBOY,
+MAX(SIPHAREBTEN) AS SIPHAREBTEN,
+MAX(SIPHAREBTHCM) AS SIPHAREBTHCM,
+MAX(SIPHAREBTYUK) AS SIPHAREBTYUK,
+MAX(SIPHARTERMINTAR)AS SIPHARTERMINTAR,
+SUM(SIPHARKDVMATRAH) AS SIPHARKDVMATRAH,
+SUM(SIPHARKDVTUTAR) AS SIPHARKDVTUTAR,
+SUM(SIPHARTOPLAMIND) AS SIPHARTOPLAMIND,
+SUM(SIPHARTUTAR) AS SIPHARTUTAR,
+MAX(SIPHARDOVFIYAT) AS SIPHARDOVFIYAT,
+MAX(SIPHARDOVKUR) AS SIPHARDOVKUR,
+MAX(SIPHARDOVTUR) AS SIPHARDOVTUR,
+SUM(SIPHARDOVTUTAR) AS SIPHARDOVTUTAR
+FROM SIPHAR WITH(NOLOCK) WHERE SIPHARREFNO='" & i & "' 
+group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIPHARACIKLAMA1,SIPHARACIKLAMA2,SIPHARACIKLAMA3"
+                            da.Fill(HarTable)
+                        Case FatModul.Irsaliye
+                            cmd.CommandText = "select * FROM IRSHAR WHERE IRSHARREFNO='" & i & "' order BY IRSHARSIRANO"
+                            da.Fill(HarTable)
+
+                    End Select
+                Next
+
+                For i = 0 To HarTable.Rows.Count - 1
+                    Dim HR = HarTable(i)
+                    Select Case Modul
+                        Case FatModul.Irsaliye
+
+                        Case FatModul.Siparis
+                            Dim FActHare As New FaturaHareket
+                            FActHare.KodTipi = HR("SIPHARKODTIP").ToString
+                            FActHare.UrunKod = HR("SIPHARSTKKOD").ToString
+                            FActHare.UrunCinsi = HR("SIPHARSTKCINS").ToString
+                            FActHare.UrunBirim = HR("SIPHARSTKBRM").ToString
+                            FActHare.Miktar = HR("SIPHARMIKTAR").ToString
+                            FActHare.Miktar2 = HR("SIPHARMIKTAR2").ToString
+                            FActHare.Miktar3 = HR("SIPHARMIKTAR3").ToString
+                            FActHare.Miktar4 = HR("SIPHARMIKTAR4").ToString
+                            FActHare.Miktar5 = HR("SIPHARMIKTAR5").ToString
+                            FActHare.Fiyat = HR("SIPHARFIYAT").ToString
+                            FActHare.Aciklama = HR("SIPHARACIKLAMA").ToString
+                            FActHare.Aciklama1 = HR("SIPHARACIKLAMA1").ToString
+                            FActHare.Aciklama2 = HR("SIPHARACIKLAMA2").ToString
+                            FActHare.Aciklama3 = HR("SIPHARACIKLAMA3").ToString
+                            FActHare.BarKod = HR("SIPHARBARKOD").ToString
+                            FActHare.BenzerKod = HR("SIPHARBENZERKOD").ToString
+                            FActHare.OzdesKod = HR("SIPHAROZDESKOD").ToString
+                            FActHare.OzKod = HR("SIPHAROZKOD").ToString
+                            FActHare.DepoKod = HR("SIPHARDEPOKOD").ToString
+                            FActHare.PartiNo = HR("SIPHARPARTINO").ToString
+                            FActHare.DovKod = HR("SIPHARDOVKOD").ToString
+                            FActHare.KdvYuz = HR("SIPHARKDVYUZ").ToString
+                            FActHare.MasMer = HR("SIPHARMASMER").ToString
+                            FActHare.IskYuz1 = HR("SIPHARISKYUZ1").ToString
+                            FActHare.IskYuz2 = HR("SIPHARISKYUZ2").ToString
+                            FActHare.IskYuz3 = HR("SIPHARISKYUZ3").ToString
+                            FActHare.IskYuz4 = HR("SIPHARISKYUZ4").ToString
+                            FActHare.IskYuz5 = HR("SIPHARISKYUZ5").ToString
+                            FActHare.FiyTip = HR("SIPHARFIYTIP").ToString
+                            FActHare.EbatAgirlik = HR("SIPHAREBTAGR").ToString
+                            FActHare.EbatBoy = HR("SIPHAREBTBOY").ToString
+                            FActHare.EbatEn = HR("SIPHAREBTEN").ToString
+                            FActHare.EbatHacim = HR("SIPHAREBTHCM").ToString
+                            FActHare.EbatYuk = HR("SIPHAREBTYUK").ToString
+                            FActHare.TerminTar = HR("SIPHARTERMINTAR").ToString
+                            FActHare.KdvMatrahi = HR("SIPHARKDVMATRAH").ToString
+                            FActHare.KdvTutari = HR("SIPHARKDVTUTAR").ToString
+                            FActHare.ToplamInd = HR("SIPHARTOPLAMIND").ToString
+                            FActHare.ToplamTutar = HR("SIPHARTUTAR").ToString
+                            FActHare.DovFiyat = HR("SIPHARDOVFIYAT").ToString
+                            FActHare.DovKur = HR("SIPHARDOVKUR").ToString
+                            FActHare.DovTur = HR("SIPHARDOVTUR").ToString
+                            FActHare.DovTutar = HR("SIPHARDOVTUTAR").ToString
+                            FaturaHarcets.Add(FActHare)
+                    End Select
+                Next
+
+                Dim HAD As String = ""
+                Dim IAD1 As String = ""
+                Dim IAD2 As String = ""
+                Dim IAD3 As String = ""
+                Dim PSL As String = ""
+                Dim ILC As String = ""
+                Dim UKS As String = ""
+                Dim IYR As String = ""
+                Dim ANADEP As String = ""
+                Dim PAR As String = ""
+                Dim KDVD As Boolean = False
+                Dim SEV As Integer = 0
+                Dim MSMR As String = ""
+                Dim SAT As String = ""
+                Dim HAJ As String = ""
+                Dim ONA As String = ""
+                Dim KON As String = ""
+                Dim IHA As String = ""
+                Dim IONA As String = ""
+                Dim IKON As String = ""
+                Dim IHTAR As Date = Nothing
+                Dim IOTAR As String = Nothing
+                Dim IKTAR As String = Nothing
+                Dim DVK As String = ""
+                Dim DVT As String = ""
+                Select Case Modul
+                    Case FatModul.SatinAlma
+
+                    Case FatModul.Siparis
+                        ' Address, workplace, approval and currency fields come from the first
+                        ' reference's header only.
+                        cmd.CommandText = "select * from SIPFIS WHERE SIPFISREFNO='" & References(0) & "'"
+                        dr = cmd.ExecuteReader
+                        If dr.Read Then
+                            HAD = dr("SIPFISADRESNO").ToString
+                            IAD1 = dr("SIPFISADRES1").ToString
+                            IAD2 = dr("SIPFISADRES2").ToString
+                            IAD3 = dr("SIPFISADRES3").ToString
+                            PSL = dr("SIPFISIL").ToString
+                            ILC = dr("SIPFISILCE").ToString
+                            UKS = dr("SIPFISULKE").ToString
+                            IYR = dr("SIPFISISYKOD").ToString
+                            ANADEP = dr("SIPFISANADEPO").ToString
+                            ' Any value other than "0" counts as VAT included.
+                            KDVD = dr("SIPFISKDVDAHILFLAG").ToString <> "0"
+                            PAR = dr("SIPFISPARTIKOD").ToString
+                            SEV = dr("SIPFISSEVNO").ToString
+                            MSMR = dr("SIPFISMASMER").ToString
+                            SAT = dr("SIPFISSATKOD").ToString
+                            HAJ = dr("SIPFISHAZKOD").ToString
+                            ONA = dr("SIPFISONAYKOD").ToString
+                            KON = dr("SIPFISKONTKOD").ToString
+
+                            IHA = dr("SIPFISHAZKOD").ToString
+                            IONA = dr("SIPFISONAYKOD").ToString
+                            IKON = dr("SIPFISKONTKOD").ToString
+
+                            IHTAR = dr("SIPFISHAZTAR").ToString
+                            IKTAR = CDate(dr("SIPFISKONTTAR").ToString)
+                            IOTAR = CDate(dr("SIPFISONAYTAR").ToString)
+
+                            DVK = dr("SIPFISDOVKOD").ToString
+                            DVT = dr("SIPFISDOVTUR").ToString
+                            dr.Close()
+                        Else
+                            dr.Close()
+                        End If
+                    Case FatModul.Irsaliye
+
+                End Select
+
+
+                Dim Master As New FaturaModel
+                '----Özel Kod----
+                Master.Aciklama1 = txtAciklama.Text.Trim
+                Master.Aciklama2 = txtAciklama2.Text.Trim
+                Master.Aciklama3 = txtAciklama3.Text.Trim
+                Master.OzelKod1 = txtOzKod1.Text.Trim
+                Master.OzelKod2 = txtOzKod2.Text.Trim
+                Master.OzelKod3 = txtOzKod3.Text.Trim
+                Master.CarKod = txtCarKod.Text.Trim
+                Master.CarUnvan = txtCarUnvan.Text.Trim
+                Master.Verdaire = txtVerDaire.Text.Trim
+                Master.VerHesNo = txtVerHesNo.Text.Trim
+                Master.EvrakNo = txtEvrakNo.Text.Trim
+                Master.EvrakNo2 = txtEvrakNo2.Text.Trim
+                Master.EvrakNo3 = txtEvrakNo3.Text.Trim
+                Master.VadeTar = txtVadeTarihi.EditValue
+                Master.Tarih = txtTarih.EditValue
+                Master.TcKimlikNo = txtTcKimlikNo.Text.Trim
+                Master.FisTipi = txtFatFisTip.Text.Trim
+                Master.Kaynak = Modul
+                Master.Hareket = FaturaHarcets
+                Master.Adres1 = IAD1
+                Master.Adres2 = IAD2
+                Master.Adres3 = IAD3
+                Master.Il = PSL
+                Master.Ilce = ILC
+                Master.Ulke = UKS
+                Master.AdresTipi = HAD
+                Master.BelgeTipi = txtBelgeTipi.EditValue.ToString
+                Master.IsyeriKodu = IYR
+                Master.DepoKodu = ANADEP
+                Master.SeviyeNo = SEV
+                Master.RefNo = 0
+                Master.PostaKodu = ""
+                Master.PartiKodu = PAR
+                Master.IrsaliyeNo = ""
+                Master.KapaliFatura = IEnum.Enums.EtaFlag.HAYIR
+                Master.KdvDahilFlag = KDVD
+                ' The header VAT rate is fixed at 20. Line rates come from SIPHARKDVYUZ.
+                Master.KdvYuz = 20
+                Master.MasMer = MSMR
+                Master.OdemeKodu = ""
+                Master.SaticiKodu = SAT
+                Master.IrsaliyeTar = Nothing
+                '-----------------------------------------
+                Master.HazKod = IHA
+                Master.KontKod = KON
+                Master.HazNot = IHA
+                Master.HazTar = IHTAR
+                Master.KontNot = IKON
+                Master.OnayTar = IOTAR
+                Master.OnayKod = ONA
+                Master.KontTar = IKTAR
+                Master.OnayNot = IONA
+
+                '--------------------------
+                Master.DovGenToplam = 0
+                Master.DovKod = DVK
+                Master.DovTur = DVT
+                ' The currency date is the invoice date as text in the current culture's format.
+                Master.DovTar = txtTarih.EditValue.ToString
+                Master.DovKur = 0
+                Master.GenIndirimTop = 0
+                Master.GenToplam = 0
+                Master.KdvMatrahi = 0
+                Master.KdvTutari = 0
+                Master.MalToplam = 0
+                ' The invoice time is the moment of saving, formatted like "14:05", not the
+                ' invoice date's time.
+                Master.Saat = Now.ToString("HH:mm")
+                FaturaModels.Add(Master)
+                ' Only one invoice is created, so FaturaResult(0) is its result. Its RefNo is
+                ' written to the orders and shown to the user.
+                FaturaResult.Add(efat.FaturaFisi(Master))
+
+
+                ' Each selected order is marked with the new invoice reference and date. The date
+                ' is stored as eight-digit yyyyMMdd text.
+                For Each i In References
+                    cmd.CommandText = "UPDATE SIPFIS SET SIPFISFATFLAG=1,SIPFISFATREFNO='" & FaturaResult(0).RefNo.ToString & "',
+SIPFISFATTAR='" & CDate(txtTarih.EditValue).ToString("yyyyMMdd") & "'
+WHERE SIPFISREFNO='" & i & "'"
+                    cmd.ExecuteNonQuery()
+                Next
+
+                ' Commit runs only after every order update has succeeded.
+                trn.Commit()
+                Msg.Mesaj("Fat.Ref.No:" & FaturaResult(0).RefNo.ToString & vbCrLf & vbCrLf & "Fatura No:" & FaturaResult(0).Evrakno.ToString & vbCrLf & vbCrLf & "Faturalama İşlemi Başarıyla Tamamlandı ...", False)
+                ' Setting DialogResult closes the modal form and tells the caller that the invoice
+                ' was created.
+                DialogResult = DialogResult.OK
+            Catch ex As Exception
+                Try
+                    ' A failing rollback is ignored so that the original exception is the one
+                    ' reported.
+                    trn.Rollback()
+                Catch exx As Exception
+                End Try
+                Msg.Hata(ex)
+            End Try
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
+        Try
+            Me.Close()
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    Private Sub txtFatFisTip_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFatFisTip.ButtonClick
+        Try
+            ' The list receives the fiş type editor itself and the current connection.
+            Dim liste As New DaldefenFisTipListe(Modul, sender, Baglan)
+            liste.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub DaldefenFrmFaturalasma_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+    End Sub
+
+
+End Class
