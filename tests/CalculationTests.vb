@@ -1,0 +1,35 @@
+Public Class CalculationTests
+    Private ReadOnly Hesap As New DaldefenICalculation
+
+    <Fact>
+    Public Sub M2ConvertsInputAndOutputUnits()
+        Assert.Equal(1D, Hesap.m2(250, 40, DaldefenICalculation.BirimCinsi.SantiMetre, DaldefenICalculation.BirimCinsi.Metre))
+        ' CDec("0,10") reads 0.10 only under the Turkish culture the program's users run.
+        Assert.Equal(20D, Hesap.m2(2, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.DesiMetre))
+    End Sub
+
+    <Fact>
+    Public Sub M3MultipliesThreeSizes()
+        Assert.Equal(0.1D, Hesap.m3(200, 50, 10, DaldefenICalculation.BirimCinsi.SantiMetre, DaldefenICalculation.BirimCinsi.Metre))
+    End Sub
+
+    <Fact>
+    Public Sub SizesOfZeroOrLessAreRejected()
+        Assert.Throws(Of ArgumentException)(Function() Hesap.m2(0, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.Metre))
+        Assert.Throws(Of ArgumentException)(Function() Hesap.m2(1, -1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.Metre))
+        Assert.Throws(Of ArgumentException)(Function() Hesap.m3(1, 1, 0, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.Metre))
+    End Sub
+
+    <Fact>
+    Public Sub TarihCountsBothEnds()
+        Assert.Equal(1, Hesap.Tarih(#2024-03-01#, #2024-03-01#))
+        Assert.Equal(3, Hesap.Tarih(#2024-03-01#, #2024-03-03#))
+        Assert.Equal(1, Hesap.Tarih(#2024-03-01 18:00#, #2024-03-02 06:00#))
+    End Sub
+
+    <Fact>
+    Public Sub BaslikGivesTheMemberName()
+        Assert.Equal("TasiyiciUnvani", IEnum.GetIrsFisToplam.Baslik(6417))
+        Assert.Null(IEnum.GetIrsFisToplam.Baslik(9999))
+    End Sub
+End Class
