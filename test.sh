@@ -3,7 +3,7 @@
 # the SQL Server stand-in on a free loopback port with a fresh data folder.
 set -u
 cd "$(dirname "$0")"
-export MONO_IOMAP=all LANG=tr_TR.UTF-8 LC_ALL=tr_TR.UTF-8
+export MONO_IOMAP=all
 dotnet build -nologo -v q || exit 1
 
 work=$(mktemp -d)
@@ -28,7 +28,7 @@ if [ -d stubs/SqlServer ]; then
 fi
 
 runner=$(find "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)
-mono "$runner" tests/bin/Debug/net48/LanmeTo.Tests.dll -parallel none -noshadow | tee "$work/out.txt"
+LANG=tr_TR.UTF-8 mono "$runner" tests/bin/Debug/net48/LanmeTo.Tests.dll -parallel none -noshadow | tee "$work/out.txt"
 status=${PIPESTATUS[0]}
 summary=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" "$work/out.txt" | tail -1)
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$summary")

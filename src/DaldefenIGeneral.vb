@@ -460,6 +460,11 @@ Public Class DaldefenIGeneral
             DaldefenIGeneral._GridSaveRestorePath = GridSaveRestorePath
         End Sub
         ''' <summary>
+        ''' Leaves the shared layout path as the last DaldefenIGeneral or GridIslemleri set it.
+        ''' </summary>
+        Public Sub New()
+        End Sub
+        ''' <summary>
         ''' The folder is created on first use. Any failure leaves the grid as it was and raises
         ''' nothing to the caller.
         ''' </summary>
