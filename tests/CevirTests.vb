@@ -1,0 +1,143 @@
+''' <summary>DaldefenICevir: text helpers, and documents copied from SIRKET01 into SIRKET02.</summary>
+Public Class CevirTests
+    Private ReadOnly Cevir As New DaldefenICevir
+
+    <Fact>
+    Public Sub RakamAndTarihGiveSqlText()
+        Assert.Equal("12.5", Cevir.Rakam("12,5"))
+        Assert.Equal("0", Cevir.Rakam(""))
+        Assert.Equal("20240305", Cevir.Tarih("05.03.2024 14:30", False))
+        Assert.Equal("20240305 14:30:00", Cevir.Tarih("05.03.2024 14:30", True))
+        Assert.Equal(Now.ToString("yyyyMMdd"), Cevir.Tarih("", False))
+        Assert.Equal(TimeSpan.FromDays(-2), Cevir.Tarih(#2024-03-05#, #2024-03-03#))
+    End Sub
+
+    Private Shared Sub Invoice()
+        Db.Clear("SIRKET01", "FATFIS", "FATHAR", "FATFISTOPLAM")
+        Db.Clear("SIRKET02", "STKHAR", "STKFIS", "CARHAR", "CARFIS")
+        Db.Exec("INSERT INTO FATFIS(FATFISREFNO,FATFISTAR,FATFISGCFLAG,FATFISCARKOD,FATFISCARUNVAN,FATFISGENTOPLAM,FATFISBRUTTOPLAM,FATFISKDVTUTARI,FATFISEVRAKNO1) VALUES (10,'20240305',2,'C1','Müşteri',118,100,18,'F001')
+INSERT INTO FATHAR(FATHARREFNO,FATHARKODTIP,FATHARSIRANO,FATHARSTKKOD,FATHARMIKTAR,FATHARDEPOKOD,FATHARTAR) VALUES (10,1,2,'S2',3,'D1','20240305')
+INSERT INTO FATHAR(FATHARREFNO,FATHARKODTIP,FATHARSIRANO,FATHARSTKKOD,FATHARMIKTAR,FATHARDEPOKOD,FATHARTAR) VALUES (10,1,1,'S1',2,'D1','20240305')
+INSERT INTO FATHAR(FATHARREFNO,FATHARKODTIP,FATHARSIRANO,FATHARSTKKOD,FATHARMIKTAR) VALUES (10,2,3,'H1',1)")
+    End Sub
+
+    <Fact>
+    Public Sub FaturaCopiesStockLinesAndHeader()
+        Invoice()
+        Dim copy As New DaldefenICevir.Eta.Fatura(Db.Command(), "SIRKET01", 10, "SIRKET02", 77, 5, IEnum.Moduller.Fatura)
+        copy.StokHareket()
+        copy.StokFis()
+        Dim lines = Db.Rows("SELECT * FROM STKHAR ORDER BY STKHARSIRANO", "SIRKET02")
+        Assert.Equal({"S1", "S2"}, lines.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STKHARSTKKOD"))).ToArray())
+        Assert.All(lines.Rows.Cast(Of DataRow), Sub(r)
+                                                    Assert.Equal(77, r("STKHARREFNO"))
+                                                    Assert.Equal(5, r("STKHARTIPI"))
+                                                    Assert.Equal(3, r("STKHARKAYNAK"))
+                                                    Assert.Equal("D1", r("STKHARANADEPO"))
+                                                End Sub)
+        Dim header = Db.Rows("SELECT * FROM STKFIS", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(77, header("STKFISREFNO"))
+        Assert.Equal(100.0, header("STKFISTOPBTUT"))
+        Assert.Equal(18.0, header("STKFISTOPKDV"))
+        Assert.Equal(New Date(2024, 3, 5), header("STKFISTAR"))
+    End Sub
+
+    <Fact>
+    Public Sub FaturaCopiesTheAccountLineItsPaymentsAndHeader()
+        Invoice()
+        Db.Exec("INSERT INTO FATFISTOPLAM(FFTREFNO,FFTKONU,FFTTUTAR,FFTTAMSAYI2) VALUES (10,2001,50,6)
+INSERT INTO FATFISTOPLAM(FFTREFNO,FFTKONU,FFTTUTAR,FFTTAMSAYI2) VALUES (10,2002,20,2)")
+        Dim copy As New DaldefenICevir.Eta.Fatura(Db.Command(), "SIRKET01", 10, "SIRKET02", 77, 5, IEnum.Moduller.Fatura)
+        copy.CariHareket()
+        copy.CariFis()
+        Dim lines = Db.Rows("SELECT * FROM CARHAR ORDER BY CARHARSIRANO", "SIRKET02").Rows.Cast(Of DataRow).ToList()
+        Assert.Equal(3, lines.Count)
+        Assert.Equal(118.0, lines(0)("CARHARTUTAR"))
+        Assert.Equal(1, lines(0)("CARHARGCFLAG"))
+        Assert.Equal("FATURA", lines(0)("CARHARISTIPKOD"))
+        Assert.Equal(50.0, lines(1)("CARHARTUTAR"))
+        Assert.Equal(8, lines(1)("CARHARISTIPNO"))
+        Assert.Equal("KREDİ KARTI", lines(1)("CARHARISTIPKOD"))
+        Assert.Equal(2, lines(1)("CARHARGCFLAG"))
+        Assert.Equal("NAKİT", lines(2)("CARHARISTIPKOD"))
+        Assert.Equal(20.0, lines(2)("CARHARODENEN"))
+        Dim header = Db.Rows("SELECT * FROM CARFIS", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(118.0, header("CARFISBORCTOP"))
+        Assert.Equal(0.0, header("CARFISALACAKTOP"))
+        Assert.Equal("C1", header("CARFISCARKOD"))
+    End Sub
+
+    <Fact>
+    Public Sub IrsaliyeCopiesStockLinesAndHeader()
+        Db.Clear("SIRKET01", "IRSFIS", "IRSHAR")
+        Db.Clear("SIRKET02", "STKHAR", "STKFIS")
+        Db.Exec("INSERT INTO IRSFIS(IRSFISREFNO,IRSFISTAR,IRSFISGCFLAG,IRSFISCARKOD,IRSFISBRUTTOPLAM) VALUES (20,'20240306',1,'C2',40)
+INSERT INTO IRSHAR(IRSHARREFNO,IRSHARKODTIP,IRSHARSIRANO,IRSHARSTKKOD,IRSHARMIKTAR) VALUES (20,1,1,'S9',4)
+INSERT INTO IRSHAR(IRSHARREFNO,IRSHARKODTIP,IRSHARSIRANO,IRSHARSTKKOD,IRSHARMIKTAR) VALUES (20,2,2,'H9',1)")
+        Dim copy As New DaldefenICevir.Eta.Irsaliye(Db.Command(), "SIRKET01", 20, "SIRKET02", 88, 4)
+        copy.StokHareket()
+        copy.StokFis()
+        Dim line = Db.Rows("SELECT * FROM STKHAR", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("S9", line("STKHARSTKKOD"))
+        Assert.Equal(4.0, line("STKHARMIKTAR"))
+        Assert.Equal(88, line("STKHARREFNO"))
+        Dim header = Db.Rows("SELECT * FROM STKFIS", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(40.0, header("STKFISTOPBTUT"))
+        Assert.Equal(0, header("STKFISMUHREFNO"))
+    End Sub
+
+    <Fact>
+    Public Sub KasaCariWritesTheAccountVoucherAndTheRefBack()
+        Db.Clear("SIRKET01", "KASAFIS", "KASAHAR", "KASFISTIP", "CARFIS", "HARREFNO")
+        Db.Clear("SIRKET02", "CARFIS", "CARHAR", "KASAFIS")
+        Db.Exec("INSERT INTO KASFISTIP(KASFTNO,KASFTCARFTNO) VALUES (3,9)
+INSERT INTO KASAFIS(KASFISREFNO,KASFISTAR,KASFISGCFLAG,KASFISBORCTOP) VALUES (30,'20240307',1,250)
+INSERT INTO KASAHAR(KASHARREFNO,KASHARTIPI,KASHARTAR,KASHARCARKOD,KASHARCARUNVAN,KASHARGCFLAG,KASHARTUTAR) VALUES (30,3,'20240307','C3','Cari 3',1,250)
+INSERT INTO KASAHAR(KASHARREFNO,KASHARTIPI,KASHARTAR,KASHARCARKOD,KASHARGCFLAG,KASHARTUTAR) VALUES (30,3,'20240307','',1,5)
+INSERT INTO CARFIS(CARFISREFNO) VALUES (14)")
+        Assert.Equal(30, New DaldefenICevir.Eta.Kasa(Db.Command(), "SIRKET01", 30, "SIRKET02", 0, True, False).Cari())
+        Dim header = Db.Rows("SELECT * FROM CARFIS", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(15, header("CARFISREFNO"))
+        Assert.Equal(9, header("CARFISTIPI"))
+        Assert.Equal(250.0, header("CARFISBORCTOP"))
+        Assert.Equal("Cari 3", header("CARFISCARUNVAN"))
+        Dim line = Db.Rows("SELECT * FROM CARHAR", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(2, line("CARHARGCFLAG"))
+        Assert.Equal(0.0, line("CARHARKALAN"))
+        Assert.Equal(15, Db.Scalar("SELECT KASHARTOPCARREFNO FROM KASAHAR WHERE KASHARCARKOD='C3'"))
+
+        Db.Clear("SIRKET02", "CARFIS", "CARHAR")
+        Db.Exec("UPDATE KASAHAR SET KASHARTOPCARREFNO=0")
+        Call New DaldefenICevir.Eta.Kasa(Db.Command(), "SIRKET01", 30, "SIRKET02", 40, False, False).Cari()
+        Assert.Equal(40, Db.Scalar("SELECT CARFISREFNO FROM CARFIS", "SIRKET02"))
+        Assert.Equal(0, Db.Scalar("SELECT KASHARTOPCARREFNO FROM KASAHAR WHERE KASHARCARKOD='C3'"))
+
+        Dim missing = Assert.Throws(Of Exception)(Function() New DaldefenICevir.Eta.Kasa(Db.Command(), "SIRKET01", 31, "SIRKET02", 0, False, False).Cari())
+        Assert.Equal("Kasa Fişi Bulunamadı ...", missing.Message)
+    End Sub
+
+    <Fact>
+    Public Sub BankaCariWritesTheAccountVoucherAndTheRefBack()
+        Db.Clear("SIRKET01", "BANKAFIS", "BANKAHAR", "BANFISTIP", "CARFIS", "HARREFNO")
+        Db.Clear("SIRKET02", "CARFIS", "CARHAR", "BANKAFIS")
+        Db.Exec("INSERT INTO BANFISTIP(BANFTNO,BANFTCARFTNO) VALUES (3,6)
+INSERT INTO BANKAFIS(BANFISREFNO,BANFISTAR,BANFISGCFLAG,BANFISALACAKTOP) VALUES (50,'20240308',2,75)
+INSERT INTO BANKAHAR(BANHARREFNO,BANHARTIPI,BANHARTAR,BANHARKARTIP,BANHARKARKOD,BANHARKARUNVAN,BANHARGCFLAG,BANHARTUTAR) VALUES (50,3,'20240308',1,'C5','Cari 5',2,75)")
+        Assert.Equal(50, New DaldefenICevir.Eta.Banka(Db.Command(), "SIRKET01", 50, "SIRKET02", 0, True, False).Cari())
+        Dim header = Db.Rows("SELECT * FROM CARFIS", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(1, header("CARFISREFNO"))
+        Assert.Equal(6, header("CARFISTIPI"))
+        Assert.Equal("C5", header("CARFISCARKOD"))
+        Dim line = Db.Rows("SELECT * FROM CARHAR", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(75.0, line("CARHARTUTAR"))
+        Assert.Equal(1, Db.Scalar("SELECT BANHARTOPCARREFNO FROM BANKAHAR"))
+
+        Db.Clear("SIRKET02", "CARFIS", "CARHAR")
+        Db.Exec("UPDATE BANKAHAR SET BANHARTOPCARREFNO=0")
+        Call New DaldefenICevir.Eta.Banka(Db.Command(), "SIRKET01", 50, "SIRKET02", 60, False, False).Cari()
+        Assert.Equal(60, Db.Scalar("SELECT CARFISREFNO FROM CARFIS", "SIRKET02"))
+        Assert.Equal(0, Db.Scalar("SELECT BANHARTOPCARREFNO FROM BANKAHAR"))
+        Dim missing = Assert.Throws(Of Exception)(Function() New DaldefenICevir.Eta.Banka(Db.Command(), "SIRKET01", 51, "SIRKET02", 0, False, False).Cari())
+        Assert.StartsWith("Banka Fişi Bulunamadı ...", missing.Message)
+    End Sub
+End Class
