@@ -46,7 +46,7 @@ Public Class DaldefenFrmIsyeriList
         Catch ex As Exception
         End Try
     End Sub
-    Dim Grid As GridIslemleri
+    Dim Grid As New GridIslemleri
 
     Private Sub GridControl1_KeyDown(sender As Object, e As KeyEventArgs) Handles GridControl1.KeyDown
         Try

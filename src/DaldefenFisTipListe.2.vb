@@ -70,7 +70,7 @@ Partial Public Class DaldefenFisTipListe
             Dim dt As New DataTable
             Select Case Mdl
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Stok
+                Case IEnum.Moduller.Stok
                     XtraTabControl1.SelectedTabPage = tabStk
                     Text = "Stok Fiş Tip Listesi"
 
@@ -84,14 +84,14 @@ Partial Public Class DaldefenFisTipListe
                     ' number order.
                     da.Fill(dt)
                     GridControl1.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.Cari
+                Case IEnum.Moduller.Cari
                     XtraTabControl1.SelectedTabPage = tabCari
                     Text = "Cari Fiş Tip Listesi"
 
                     cmd.CommandText = "select ISNULL(CARFTMODUL,2) CARFTMODUL, CARFTNO, CARFTKOD, CARFTACIKLAMA, cast(CARFTONAY as bit) CARFTONAY, CARFTEVRAKNO, CARFTDIZDOS, CARFTMUHFTNO, CARFTMUHGRUP, CARFTKARFTNO from  CARFISTIP Order BY CARFTNO"
                     da.Fill(dt)
                     GridControl2.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.Fatura
+                Case IEnum.Moduller.Fatura
                     XtraTabControl1.SelectedTabPage = tabFatura
                     Text = "Fatura Fiş Tip Listesi"
 
@@ -100,7 +100,7 @@ Partial Public Class DaldefenFisTipListe
                                       " ORDER BY FATFTNO"
                     da.Fill(dt)
                     GridControl3.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.Muhasebe
+                Case IEnum.Moduller.Muhasebe
                     XtraTabControl1.SelectedTabPage = tabMuhasebe
                     Text = "Muhasebe Fiş Tip Listesi"
 
@@ -109,7 +109,7 @@ Partial Public Class DaldefenFisTipListe
                                       " ORDER BY MUHFTNO"
                     da.Fill(dt)
                     GridControl4.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.CekSenet
+                Case IEnum.Moduller.CekSenet
                     XtraTabControl1.SelectedTabPage = tabCekSenet
                     Text = "Cek/Senet Fiş Tip Listesi"
 
@@ -118,7 +118,7 @@ Partial Public Class DaldefenFisTipListe
                                       " ORDER BY CSNFTNO"
                     da.Fill(dt)
                     GridControl5.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.İrsaliye
+                Case IEnum.Moduller.Irsaliye
                     XtraTabControl1.SelectedTabPage = tabIrsaliye
                     Text = "İrsaliye Fiş Tip Listesi"
 
@@ -127,7 +127,7 @@ Partial Public Class DaldefenFisTipListe
                                       " ORDER BY IRSFTNO"
                     da.Fill(dt)
                     GridControl6.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.Uretim
+                Case IEnum.Moduller.Uretim
                     XtraTabControl1.SelectedTabPage = tabUretim
                     Text = "Üretim Fiş Tip Listesi"
 
@@ -136,7 +136,7 @@ Partial Public Class DaldefenFisTipListe
                                       " Order by URTFTNO"
                     da.Fill(dt)
                     GridControl7.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.siparis
+                Case IEnum.Moduller.Siparis
                     XtraTabControl1.SelectedTabPage = tabSiparis
                     Text = "Sipariş Fiş Tip Listesi"
 
@@ -145,7 +145,7 @@ Partial Public Class DaldefenFisTipListe
                                       " Order by SIPFTNO"
                     da.Fill(dt)
                     GridControl9.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.Kasa
+                Case IEnum.Moduller.Kasa
                     XtraTabControl1.SelectedTabPage = tabKasa
                     Text = "Kasa Fiş Tip Listesi"
 
@@ -154,7 +154,7 @@ Partial Public Class DaldefenFisTipListe
                                       " Order by KASFTNO "
                     da.Fill(dt)
                     GridControl10.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.Banka
+                Case IEnum.Moduller.Banka
                     XtraTabControl1.SelectedTabPage = tabBanka
                     Text = "Banka Fiş Tip Listesi"
 
@@ -163,7 +163,7 @@ Partial Public Class DaldefenFisTipListe
                                       " Order by BANFTNO"
                     da.Fill(dt)
                     GridControl11.DataSource = dt
-                Case DaldefenEnums.IEnum.Enums.Moduller.SatınAlma
+                Case IEnum.Moduller.SatinAlma
                     XtraTabControl1.SelectedTabPage = tabSatinAlma
                     Text = "Satın Alma Fiş Tip Listesi"
 
@@ -201,27 +201,27 @@ Partial Public Class DaldefenFisTipListe
         Try
             Select Case Mdl
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Stok
+                Case IEnum.Moduller.Stok
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Cari
+                Case IEnum.Moduller.Cari
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Fatura
+                Case IEnum.Moduller.Fatura
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Muhasebe
+                Case IEnum.Moduller.Muhasebe
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.CekSenet
+                Case IEnum.Moduller.CekSenet
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.İrsaliye
+                Case IEnum.Moduller.Irsaliye
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Uretim
+                Case IEnum.Moduller.Uretim
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.siparis
+                Case IEnum.Moduller.Siparis
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Kasa
+                Case IEnum.Moduller.Kasa
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.Banka
+                Case IEnum.Moduller.Banka
 
-                Case DaldefenEnums.IEnum.Enums.Moduller.SatınAlma
+                Case IEnum.Moduller.SatinAlma
 
             End Select
         Catch ex As Exception
@@ -382,6 +382,8 @@ Partial Public Class DaldefenFisTipListe
                 kod = GridView6.GetFocusedRowCellValue("IRSFTNO").ToString.Trim
                 If bttn Is Nothing Then
                 Else
+                    bttn.Text = kod
+                    Close()
                 End If
             End If
         Catch ex As Exception

@@ -116,27 +116,27 @@ Partial Public Class DaldefenFisTipListe
         Try
             ' A module with no matching case leaves focus at the form's default.
             Select Case Mdl
-                Case DaldefenEnums.IEnum.Enums.Moduller.Stk_Mlzm
+                Case IEnum.Moduller.Stok
                     GridView1.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Ssyn_Mlzm
+                Case IEnum.Moduller.Cari
                     GridView2.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Mly_Mlzm
+                Case IEnum.Moduller.Fatura
                     GridView3.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Off_Mlzm
+                Case IEnum.Moduller.Muhasebe
                     GridView4.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Bnk_Mlzm
+                Case IEnum.Moduller.CekSenet
                     GridView5.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Dvz_Mlzm
+                Case IEnum.Moduller.Irsaliye
                     GridView6.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Uretm
+                Case IEnum.Moduller.Uretim
                     GridView7.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Satnlm_Sip
+                Case IEnum.Moduller.Siparis
                     GridView9.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Kasa_Yonetim
+                Case IEnum.Moduller.Kasa
                     GridView10.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Bankalar
+                Case IEnum.Moduller.Banka
                     GridView11.Focus()
-                Case DaldefenEnums.IEnum.Enums.Moduller.Siparisler
+                Case IEnum.Moduller.SatinAlma
                     GridView13.Focus()
             End Select
         Catch ex As Exception

@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports DaldefenEnums.IEnum.Enums
+Imports LanmeTo.IEnum
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class DaldefenFisTipListe
     Inherits DevExpress.XtraEditors.XtraForm

@@ -1,7 +1,7 @@
 Public Class DaldefenFrmKdvList
     Dim btn
     Dim oran As Boolean = False
-    Dim Grid As DaldefenIGeneral.GridIslemleri
+    Dim Grid As New DaldefenIGeneral.GridIslemleri
     Public Sub New(ByVal fbtn As Object, ByVal OranMi As Boolean)
         ' Bu çağrı Windows Form Tasarımcısı için gereklidir.
         InitializeComponent()

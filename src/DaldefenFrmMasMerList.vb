@@ -4,7 +4,7 @@ Public Class DaldefenFrmMasMerList
     Dim Baglan As New SqlClient.SqlConnection(DaldefenIGeneral.Baglan.ConnectionString)
 
     Dim btn
-    Dim Grid As GridIslemleri
+    Dim Grid As New GridIslemleri
     Sub New(ByVal fbtn)
         InitializeComponent()
         btn = fbtn

@@ -7,7 +7,8 @@ Public Class DaldefenFrmOzkodList
     Dim btn As DevExpress.XtraEditors.ButtonEdit
 
     Dim Msg As New DaldefenIMesaj
-    Dim Grid As GridIslemleri
+    Private Export As New DaldefenIExport
+    Dim Grid As New GridIslemleri
     Public Sub New(fbtn As DevExpress.XtraEditors.ButtonEdit, fmodul As IEnum.Moduller, fkonu As Integer, fmaster As String)
         InitializeComponent()
 
@@ -163,6 +164,7 @@ Public Class DaldefenFrmOzkodList
     End Sub
     Private Sub BarButtonItem1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick
         Try
+            Export.Excel(GridView1, Me.Text)
 
         Catch ex As Exception
 

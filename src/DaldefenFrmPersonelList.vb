@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 
 Public Class DaldefenFrmPersonelList
     Dim btn As Object
-    Dim Grid As DaldefenIGeneral.GridIslemleri
+    Dim Grid As New DaldefenIGeneral.GridIslemleri
     Public Sub New(ByVal fbtn As Object)
 
         ' This call is required by the designer.

@@ -4,7 +4,7 @@ Public Class DaldefenFrmSaticiList
     Dim btn As Object
     Dim Baglan As New SqlConnection(DaldefenIGeneral.Baglan.ConnectionString)
     Dim Msg As New DaldefenIMesaj
-    Dim Grid As DaldefenIGeneral.GridIslemleri
+    Dim Grid As New DaldefenIGeneral.GridIslemleri
     Public Sub New(ByVal fbtn As Object)
 
         InitializeComponent()
@@ -37,7 +37,7 @@ Public Class DaldefenFrmSaticiList
 order by SATPLSKOD"
             ' '*' typed by the user becomes the SQL '%' wildcard, and an empty box gives '%%',
             ' which lists every card.
-            cmd.Parameters.AddWithValue("@ara", Replace(txtara.Text.Trim, "*", "%"))
+            cmd.Parameters.AddWithValue("@ara", txtara.Text.Trim.Replace("*", "%"))
             Dim da As New SqlDataAdapter(cmd)
             Dim dt As New DataTable
             da.Fill(dt)

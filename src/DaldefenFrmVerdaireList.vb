@@ -4,7 +4,7 @@ Public Class DaldefenFrmVerdaireList
 
     Dim btn As Object
     Private Export As New DaldefenIExport
-    Private Grid As DaldefenIGeneral.GridIslemleri
+    Private Grid As New DaldefenIGeneral.GridIslemleri
     Sub New(ByVal fbtn As Object)
         InitializeComponent()
         btn = fbtn

@@ -40,7 +40,11 @@ Friend Module Ui
             Work.Add(Sub()
                          Try
                              Reset()
+                             Unexpected = Nothing
+                             If Poll Is Nothing Then Poll = New Timer With {.Interval = 50}
+                             Poll.Start()
                              body()
+                             If Unexpected IsNot Nothing Then Throw New InvalidOperationException("Unexpected dialog: " & Unexpected)
                          Catch ex As Exception
                              failure = ex
                          Finally
@@ -71,23 +75,34 @@ Friend Module Ui
               End Sub)
     End Sub
 
+    Private Waited As Integer
+    Private Unexpected As String
+
     Private Sub Queue(answer As Action(Of Form))
         Pending.Enqueue(answer)
-        If Poll Is Nothing Then Poll = New Timer With {.Interval = 50}
-        Poll.Start()
     End Sub
 
     Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
         Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not Handled.Contains(f) AndAlso
             (f.GetType().Name = "MessageBoxForm" OrElse f.GetType().Name = "DialogForm"))
-        If dialog Is Nothing OrElse Pending.Count = 0 Then Return
+        If dialog Is Nothing Then
+            Waited = 0
+            Return
+        End If
+        ' A dialog that no answer was queued for is closed after a few seconds and fails the test.
+        If Pending.Count = 0 Then
+            Waited += 1
+            If Waited < 60 Then Return
+            Unexpected = dialog.Text & ": " & CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog))
+            Pending.Enqueue(Sub(f) f.Controls.OfType(Of Button)().First().PerformClick())
+        End If
+        Waited = 0
         Handled.Add(dialog)
         If dialog.GetType().Name = "MessageBoxForm" Then
             Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
             Boxes.Add(New Shown With {.Caption = dialog.Text, .Text = CStr(text)})
         End If
         Pending.Dequeue()(dialog)
-        If Pending.Count = 0 Then Poll.Stop()
     End Sub
 
     ''' <summary>A key pressed in the grid, as its DataGridView receives it.</summary>
@@ -104,5 +119,22 @@ Friend Module Ui
     ''' <summary>The grid's DataGridView, as the user sees it.</summary>
     Function Inner(grid As DevExpress.XtraGrid.GridControl) As DataGridView
         Return grid.Controls.OfType(Of DataGridView)().First()
+    End Function
+End Module
+
+Friend Module Find
+    ''' <summary>The control with this name anywhere on the form.</summary>
+    Function Control(Of T As Control)(parent As Control, name As String) As T
+        Return DirectCast(parent.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>The grid's view, as the form's code sees it.</summary>
+    Function View(grid As DevExpress.XtraGrid.GridControl) As DevExpress.XtraGrid.Views.Grid.GridView
+        Return DirectCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+    End Function
+
+    ''' <summary>A tool-strip button that a BarManager put on the form.</summary>
+    Function ToolButton(form As Form, caption As String) As ToolStripItem
+        Return form.Controls.OfType(Of ToolStrip)().SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).Single(Function(i) i.Text = caption)
     End Function
 End Module

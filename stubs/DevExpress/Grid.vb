@@ -416,7 +416,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Set(value As Integer)
                 Dim g = Grid
                 If g Is Nothing OrElse value < 0 OrElse value >= g.Rows.Count OrElse g.Columns.Count = 0 Then Return
-                Dim first = g.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim first = g.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) c.Visible)
                 If first IsNot Nothing Then g.CurrentCell = g.Rows(value).Cells(first.Index)
             End Set
         End Property

@@ -9,6 +9,9 @@ Public Module Functions
         "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-ddTHH:mm:ss", "yyyy-MM-dd HH:mm:ss.fff", "dd.MM.yyyy", "dd.MM.yyyy HH:mm:ss"}
 
     Public Sub Register(connection As SqliteConnection)
+        ' Text columns are declared COLLATE NOCASE; like SQL Server's default collation, it orders
+        ' letters such as Ç and Ş beside C and S and ignores case.
+        connection.CreateCollation("NOCASE", Function(a, b) String.Compare(a, b, Invariant, CompareOptions.IgnoreCase))
         connection.CreateFunction(Of Object, Object, Object)("TSQL_ADD", AddressOf Add, True)
         connection.CreateFunction(Of Object, Object)("YEAR", Function(v) If(IsNull(v), Nothing, CObj(CLng(ToDate(v).Year))), True)
         connection.CreateFunction(Of Object, Object)("MONTH", Function(v) If(IsNull(v), Nothing, CObj(CLng(ToDate(v).Month))), True)

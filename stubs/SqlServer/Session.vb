@@ -167,6 +167,11 @@ Public Class Session
         While Not r.AtEnd
             values.Add(r.Parameter())
         End While
+        If r.Unsupplied.Count > 0 Then
+            w.ErrorToken(8178, "The parameterized query '(" & CStr(values(1).Value) & ")" & CStr(values(0).Value) & "' expects the parameter '" & r.Unsupplied(0) & "', which was not supplied.")
+            w.Done(&HFD, 2, 0, 0)
+            Return w
+        End If
         If name <> "sp_executesql" Then
             w.ErrorToken(2812, "Could not find stored procedure '" & name & "'.")
             w.Done(&HFD, 2, 0, 0)
@@ -242,6 +247,8 @@ Public Class RpcReader
         At = start
     End Sub
 
+    Public ReadOnly Unsupplied As New List(Of String)
+
     Public ReadOnly Property AtEnd As Boolean
         Get
             Return At >= Data.Length
@@ -280,7 +287,8 @@ Public Class RpcReader
     ''' <summary>One parameter: its name and its value as a .NET value (dates as yyyyMMdd HH:mm:ss text).</summary>
     Public Function Parameter() As (Name As String, Value As Object)
         Dim name = Text([Byte]())
-        [Byte]()
+        ' A parameter flagged "default value" (a .NET Nothing) was not supplied at all.
+        If ([Byte]() And 2) = 2 Then Unsupplied.Add(name)
         Dim type = [Byte]()
         Select Case type
             Case &H26, &H68, &H6D, &H6F, &H6E ' INTN, BITN, FLTN, DATETIMN, MONEYN
