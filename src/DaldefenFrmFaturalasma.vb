@@ -132,7 +132,7 @@ Public Class DaldefenFrmFaturalasma
             ' The first row sets the customer and the in/out direction that every other row must
             ' match. A single mismatch aborts the whole form rather than skipping that row.
             Dim Carb As String = FisTable(0)(CarField)
-            Dim Tip As IEnum.Enums.EtaGcFlag = FisTable(0)(EFlagField)
+            Dim Tip As IEnum.EtaGcFlag = FisTable(0)(EFlagField)
             Dim Toplam As Decimal
             For i = 0 To FisTable.Rows.Count - 1
                 If Carb.Trim <> FisTable(i)(CarField).ToString.Trim Then
@@ -336,7 +336,50 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                     Dim HR = HarTable(i)
                     Select Case Modul
                         Case FatModul.Irsaliye
-
+                            Dim IrsHare As New FaturaHareket
+                            IrsHare.KodTipi = HR("IRSHARKODTIP").ToString
+                            IrsHare.UrunKod = HR("IRSHARSTKKOD").ToString
+                            IrsHare.UrunCinsi = HR("IRSHARSTKCINS").ToString
+                            IrsHare.UrunBirim = HR("IRSHARSTKBRM").ToString
+                            IrsHare.Miktar = HR("IRSHARMIKTAR").ToString
+                            IrsHare.Miktar2 = HR("IRSHARMIKTAR2").ToString
+                            IrsHare.Miktar3 = HR("IRSHARMIKTAR3").ToString
+                            IrsHare.Miktar4 = HR("IRSHARMIKTAR4").ToString
+                            IrsHare.Miktar5 = HR("IRSHARMIKTAR5").ToString
+                            IrsHare.Fiyat = HR("IRSHARFIYAT").ToString
+                            IrsHare.Aciklama = HR("IRSHARACIKLAMA").ToString
+                            IrsHare.Aciklama1 = HR("IRSHARACIKLAMA1").ToString
+                            IrsHare.Aciklama2 = HR("IRSHARACIKLAMA2").ToString
+                            IrsHare.Aciklama3 = HR("IRSHARACIKLAMA3").ToString
+                            IrsHare.BarKod = HR("IRSHARBARKOD").ToString
+                            IrsHare.BenzerKod = HR("IRSHARBENZERKOD").ToString
+                            IrsHare.OzdesKod = HR("IRSHAROZDESKOD").ToString
+                            IrsHare.OzKod = HR("IRSHAROZKOD").ToString
+                            IrsHare.DepoKod = HR("IRSHARDEPOKOD").ToString
+                            IrsHare.PartiNo = HR("IRSHARPARTINO").ToString
+                            IrsHare.DovKod = HR("IRSHARDOVKOD").ToString
+                            IrsHare.KdvYuz = HR("IRSHARKDVYUZ").ToString
+                            IrsHare.MasMer = HR("IRSHARMASMER").ToString
+                            IrsHare.IskYuz1 = HR("IRSHARISKYUZ1").ToString
+                            IrsHare.IskYuz2 = HR("IRSHARISKYUZ2").ToString
+                            IrsHare.IskYuz3 = HR("IRSHARISKYUZ3").ToString
+                            IrsHare.IskYuz4 = HR("IRSHARISKYUZ4").ToString
+                            IrsHare.IskYuz5 = HR("IRSHARISKYUZ5").ToString
+                            IrsHare.FiyTip = HR("IRSHARFIYTIP").ToString
+                            IrsHare.EbatAgirlik = HR("IRSHAREBTAGR").ToString
+                            IrsHare.EbatBoy = HR("IRSHAREBTBOY").ToString
+                            IrsHare.EbatEn = HR("IRSHAREBTEN").ToString
+                            IrsHare.EbatHacim = HR("IRSHAREBTHCM").ToString
+                            IrsHare.EbatYuk = HR("IRSHAREBTYUK").ToString
+                            IrsHare.KdvMatrahi = HR("IRSHARKDVMATRAH").ToString
+                            IrsHare.KdvTutari = HR("IRSHARKDVTUTAR").ToString
+                            IrsHare.ToplamInd = HR("IRSHARTOPLAMIND").ToString
+                            IrsHare.ToplamTutar = HR("IRSHARTUTAR").ToString
+                            IrsHare.DovFiyat = HR("IRSHARDOVFIYAT").ToString
+                            IrsHare.DovKur = HR("IRSHARDOVKUR").ToString
+                            IrsHare.DovTur = HR("IRSHARDOVTUR").ToString
+                            IrsHare.DovTutar = HR("IRSHARDOVTUTAR").ToString
+                            FaturaHarcets.Add(IrsHare)
                         Case FatModul.Siparis
                             Dim FActHare As New FaturaHareket
                             FActHare.KodTipi = HR("SIPHARKODTIP").ToString
@@ -454,7 +497,43 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                             dr.Close()
                         End If
                     Case FatModul.Irsaliye
+                        ' The same header fields, from the first delivery note.
+                        cmd.CommandText = "select * from IRSFIS WHERE IRSFISREFNO=@IRSFISREFNO"
+                        cmd.Parameters.Clear()
+                        cmd.Parameters.AddWithValue("@IRSFISREFNO", References(0))
+                        dr = cmd.ExecuteReader
+                        If dr.Read Then
+                            HAD = dr("IRSFISADRESNO").ToString
+                            IAD1 = dr("IRSFISADRES1").ToString
+                            IAD2 = dr("IRSFISADRES2").ToString
+                            IAD3 = dr("IRSFISADRES3").ToString
+                            PSL = dr("IRSFISIL").ToString
+                            ILC = dr("IRSFISILCE").ToString
+                            UKS = dr("IRSFISULKE").ToString
+                            IYR = dr("IRSFISISYKOD").ToString
+                            ANADEP = dr("IRSFISANADEPO").ToString
+                            KDVD = dr("IRSFISKDVDAHILFLAG").ToString <> "0"
+                            PAR = dr("IRSFISPARTIKOD").ToString
+                            SEV = dr("IRSFISSEVNO").ToString
+                            MSMR = dr("IRSFISMASMER").ToString
+                            SAT = dr("IRSFISSATKOD").ToString
+                            HAJ = dr("IRSFISHAZKOD").ToString
+                            ONA = dr("IRSFISONAYKOD").ToString
+                            KON = dr("IRSFISKONTKOD").ToString
 
+                            IHA = dr("IRSFISHAZKOD").ToString
+                            IONA = dr("IRSFISONAYKOD").ToString
+                            IKON = dr("IRSFISKONTKOD").ToString
+
+                            IHTAR = dr("IRSFISHAZTAR").ToString
+                            IKTAR = CDate(dr("IRSFISKONTTAR").ToString)
+                            IOTAR = CDate(dr("IRSFISONAYTAR").ToString)
+
+                            DVK = dr("IRSFISDOVKOD").ToString
+                            DVT = dr("IRSFISDOVTUR").ToString
+                        End If
+                        dr.Close()
+                        cmd.Parameters.Clear()
                 End Select
 
 
@@ -494,7 +573,7 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                 Master.PostaKodu = ""
                 Master.PartiKodu = PAR
                 Master.IrsaliyeNo = ""
-                Master.KapaliFatura = IEnum.Enums.EtaFlag.HAYIR
+                Master.KapaliFatura = IEnum.EtaFlag.Hayir
                 Master.KdvDahilFlag = KDVD
                 ' The header VAT rate is fixed at 20. Line rates come from SIPHARKDVYUZ.
                 Master.KdvYuz = 20
@@ -534,9 +613,18 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                 FaturaResult.Add(efat.FaturaFisi(Master))
 
 
-                ' Each selected order is marked with the new invoice reference and date. The date
-                ' is stored as eight-digit yyyyMMdd text.
+                ' Each selected order, or delivery note, is marked with the new invoice reference
+                ' and date. The date is stored as eight-digit yyyyMMdd text.
                 For Each i In References
+                    If Modul = FatModul.Irsaliye Then
+                        cmd.CommandText = "UPDATE IRSFIS SET IRSFISFATFLAG=1,IRSFISFATREFNO=@FATREFNO,IRSFISFATTAR=@FATTAR WHERE IRSFISREFNO=@IRSFISREFNO"
+                        cmd.Parameters.Clear()
+                        cmd.Parameters.AddWithValue("@FATREFNO", FaturaResult(0).RefNo)
+                        cmd.Parameters.AddWithValue("@FATTAR", CDate(txtTarih.EditValue).ToString("yyyyMMdd"))
+                        cmd.Parameters.AddWithValue("@IRSFISREFNO", i)
+                        cmd.ExecuteNonQuery()
+                        Continue For
+                    End If
                     cmd.CommandText = "UPDATE SIPFIS SET SIPFISFATFLAG=1,SIPFISFATREFNO='" & FaturaResult(0).RefNo.ToString & "',
 SIPFISFATTAR='" & CDate(txtTarih.EditValue).ToString("yyyyMMdd") & "'
 WHERE SIPFISREFNO='" & i & "'"

@@ -75,7 +75,7 @@ Public Class DaldefenIFaturalama
 
             Next
 
-            Return False
+            Return True
 
 
         Catch ex As Exception

@@ -78,13 +78,17 @@ Friend Module Ui
     Private Waited As Integer
     Private Unexpected As String
 
+    ''' <summary>The next dialog is answered by this action, as the user would work in it.</summary>
+    Sub Answer(answer As Action(Of Form))
+        Queue(answer)
+    End Sub
+
     Private Sub Queue(answer As Action(Of Form))
         Pending.Enqueue(answer)
     End Sub
 
     Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
-        Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not Handled.Contains(f) AndAlso
-            (f.GetType().Name = "MessageBoxForm" OrElse f.GetType().Name = "DialogForm"))
+        Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not Handled.Contains(f))
         If dialog Is Nothing Then
             Waited = 0
             Return

@@ -120,9 +120,13 @@ Public Class Engine
         End Using
     End Sub
 
-    ''' <summary>The SQLite prefix for a database name: "" for the current one, else "NAME." once attached.</summary>
+    ''' <summary>
+    ''' The SQLite prefix for a database name: "main." for the current one, else "NAME." once
+    ''' attached. A name always gets a prefix: SQLite would look for a bare table name in the
+    ''' attached databases too, where SQL Server looks only in the current one.
+    ''' </summary>
     Public Function Prefix(database As String) As String
-        If String.IsNullOrEmpty(database) OrElse String.Equals(database, Me.Database, StringComparison.OrdinalIgnoreCase) Then Return ""
+        If String.IsNullOrEmpty(database) OrElse String.Equals(database, Me.Database, StringComparison.OrdinalIgnoreCase) Then Return """main""."
         Dim name = database.ToUpperInvariant()
         If Not Attached.Contains(name) Then Attach(name)
         Return """" & name & """."
