@@ -35,8 +35,8 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
     End Sub
 
     ''' <summary>Everything that invoicing writes, to compare before and after.</summary>
-    Private Shared Function Snapshot(Optional database As String = Sirket) As String
-        Return String.Join("|", {"FATFIS", "FATHAR", "HARREFNO", "SIRKETLOG", "EVRAKNO", "SIPFIS", "IRSFIS"}.Select(
+    Private Shared Function Snapshot(Optional database As String = Sirket, Optional tables As String() = Nothing) As String
+        Return String.Join("|", If(tables, {"FATFIS", "FATHAR", "HARREFNO", "SIRKETLOG", "EVRAKNO", "SIPFIS", "IRSFIS"}).Select(
             Function(t) String.Join(";", Db.Rows("SELECT * FROM " & t, database).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))))
     End Function
 
@@ -152,8 +152,8 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
     Public Sub AFailureInsideTheTransactionRollsEverythingBack()
         Seed("SIRKET03")
         Db.Exec("DROP TABLE SIRKETLOG", "SIRKET03")
-        Dim before = String.Join("|", {"FATFIS", "FATHAR", "HARREFNO", "EVRAKNO", "SIPFIS"}.Select(
-            Function(t) String.Join(";", Db.Rows("SELECT * FROM " & t, "SIRKET03").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))))
+        Dim written = {"FATFIS", "FATHAR", "HARREFNO", "EVRAKNO", "SIPFIS"}
+        Dim before = Snapshot("SIRKET03", written)
         Ui.Run(Sub()
                    Dim dialog = Open({101, 102}, DaldefenFrmFaturalasma.FatModul.Siparis, "SIRKET03")
                    Ui.Click("OK")
@@ -162,9 +162,7 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
                    Assert.Contains("SIRKETLOG", Ui.Boxes.Last().Text)
                    Assert.NotEqual(DialogResult.OK, dialog.DialogResult)
                End Sub)
-        Dim after = String.Join("|", {"FATFIS", "FATHAR", "HARREFNO", "EVRAKNO", "SIPFIS"}.Select(
-            Function(t) String.Join(";", Db.Rows("SELECT * FROM " & t, "SIRKET03").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))))
-        Assert.Equal(before, after)
+        Assert.Equal(before, Snapshot("SIRKET03", written))
     End Sub
 
     <Fact>

@@ -528,7 +528,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         ''' <summary>The rows of a DataTable or DataView source, once both members are set.</summary>
         Friend Iterator Function Rows() As IEnumerable(Of DataRowView)
-            Dim view As DataView = If(TryCast(_dataSource, DataView), TryCast(_dataSource, DataTable)?.DefaultView)
+            Dim view As DataView = Exporter.AsView(_dataSource)
             If view Is Nothing OrElse _displayMember = "" OrElse _valueMember = "" Then Return
             For Each row As DataRowView In view
                 Yield row

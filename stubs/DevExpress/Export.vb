@@ -8,6 +8,7 @@ Imports PdfSharpCore.Pdf
 
 Namespace DevExpress
     Friend Module Exporter
+        ''' <summary>The rows of a DataTable or DataView source; Nothing for any other.</summary>
         Function AsView(source As Object) As DataView
             Return If(TryCast(source, DataView), TryCast(source, DataTable)?.DefaultView)
         End Function

@@ -70,7 +70,7 @@ Namespace DevExpress.XtraGrid
         ''' <summary>The bound rows as a DataView, for a DataTable or DataView source.</summary>
         Friend ReadOnly Property Rows As DataView
             Get
-                Return If(TryCast(_dataSource, DataView), TryCast(_dataSource, DataTable)?.DefaultView)
+                Return Exporter.AsView(_dataSource)
             End Get
         End Property
 
