@@ -97,7 +97,6 @@ Namespace DevExpress.XtraGrid
             Finally
                 _rebuilding = False
             End Try
-            DrawIndicators()
         End Sub
 
         Friend Sub DrawIndicators()

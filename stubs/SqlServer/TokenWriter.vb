@@ -88,9 +88,12 @@ Public Class TokenWriter
     Public Sub ResultSet(result As Result)
         [Byte](&H81)
         Word(result.Columns.Count)
-        Dim long_ As New List(Of Boolean)
+        ' Text longer than 4000 characters goes as NVARCHAR(MAX), in PLP chunks.
+        Dim isLong(result.Columns.Count - 1) As Boolean
         For i = 0 To result.Columns.Count - 1
             Dim column = result.Columns(i)
+            Dim index = i
+            isLong(i) = column.Kind = ColumnKind.Text AndAlso result.Rows.Any(Function(r) r(index) IsNot Nothing AndAlso CStr(r(index)).Length > 4000)
             Int(0)
             Word(1)
             Select Case column.Kind
@@ -100,19 +103,16 @@ Public Class TokenWriter
                 Case ColumnKind.Bit : [Byte](&H68) : [Byte](1)
                 Case ColumnKind.DateTime : [Byte](&H6F) : [Byte](8)
                 Case Else
-                    Dim isLong = result.Rows.Any(Function(r) r(i) IsNot Nothing AndAlso CStr(r(i)).Length > 4000)
-                    long_.Add(isLong)
                     [Byte](&HE7)
-                    Word(If(isLong, &HFFFF, 8000))
+                    Word(If(isLong(i), &HFFFF, 8000))
                     Bytes(Collation)
             End Select
-            If column.Kind <> ColumnKind.Text Then long_.Add(False)
             BVarChar(column.Name)
         Next
         For Each row In result.Rows
             [Byte](&HD1)
             For i = 0 To result.Columns.Count - 1
-                Value(result.Columns(i).Kind, row(i), long_(i))
+                Value(result.Columns(i).Kind, row(i), isLong(i))
             Next
         Next
     End Sub
