@@ -6,6 +6,18 @@ Public Class GeneralTests
     End Sub
 
     <Fact>
+    Public Sub TheConstructorsSetTheSharedState()
+        Dim full As New DaldefenIGeneral("U9", New SqlConnection(Db.ConnectionString("SIRKET02")), "MASTER2", Nothing, "/tmp/a")
+        Assert.Equal("SIRKET02", New SqlConnectionStringBuilder(DaldefenIGeneral.Baglan.ConnectionString).InitialCatalog)
+        Assert.Equal("", DaldefenIGeneral.Sirket2Name)
+        Dim pathOnly As New DaldefenIGeneral("/tmp/b", "U8")
+        Assert.Equal("U8", DaldefenIGeneral.KulKod)
+        Assert.Equal("/tmp/b", DaldefenIGeneral._GridSaveRestorePath)
+        Assert.Equal("MASTER2", DaldefenIGeneral.MasterName)
+        Assert.Equal("SIRKET02", New SqlConnectionStringBuilder(DaldefenIGeneral.Baglan.ConnectionString).InitialCatalog)
+    End Sub
+
+    <Fact>
     Public Sub GetEtaRefNoTakesTheLargerOfMaxPlusOneAndTheStoredFloorOnce()
         Db.Clear("SIRKET01", "FATFIS", "HARREFNO")
         Dim cmd = Db.Command()

@@ -12,6 +12,18 @@ Public Class MesajTests
     End Sub
 
     <Fact>
+    Public Sub GetMsgSavedAndDeletedShowTheDefaultTexts()
+        Ui.Run(Sub()
+                   Dim msg As New DaldefenIMesaj With {.GetSave = "değişti"}
+                   Ui.Click("OK")
+                   msg.GetMsgSaved()
+                   Ui.Click("OK")
+                   msg.GetMsgDeleted()
+                   Assert.Equal({"Kayıt İşlemi Başarıyla Tamamlandı ...", "Kayıt Başarıyla Silindi ..."}, Ui.Boxes.Select(Function(b) b.Text).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SorReturnsTheAnswer()
         Ui.Run(Sub()
                    Ui.Click("OK")
