@@ -20,6 +20,7 @@ Public Class DaldefenFrmIl
             ' as LIKE wildcards.
             Grid.Doldur(GridControl1, "SELECT BOLGEALAN,BOLGEADI,BOLGEACIKLAMA FROM " & DaldefenIGeneral.MasterName & "..BOLGE
 WHERE BOLGEFLAG=2 and BOLGEULKE LIKE '" & kod.Replace("'", "''") & "'")
+            Grid.Oku(Me.Name, GridView1)
         Catch ex As Exception
 
         End Try
@@ -29,7 +30,7 @@ WHERE BOLGEFLAG=2 and BOLGEULKE LIKE '" & kod.Replace("'", "''") & "'")
 
     Private Sub GridView1_ColumnWidthChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.ColumnEventArgs) Handles GridView1.ColumnWidthChanged
         Try
-
+            Grid.Yaz(Me.Name, sender)
         Catch ex As Exception
 
         End Try
@@ -37,7 +38,7 @@ WHERE BOLGEFLAG=2 and BOLGEULKE LIKE '" & kod.Replace("'", "''") & "'")
 
     Private Sub GridView1_ColumnPositionChanged(sender As Object, e As EventArgs) Handles GridView1.ColumnPositionChanged
         Try
-
+            Grid.Yaz(Me.Name, sender)
         Catch ex As Exception
 
         End Try

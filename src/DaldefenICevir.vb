@@ -388,18 +388,17 @@ Public Class DaldefenICevir
                         Reader.Close()
                         ' A target number passed by the caller is kept; only 0 asks GetEtaRefNo
                         ' for a number.
-                        If HedefRefNo = 0 Then HedefRefNo = DaldefenIGeneral.GetEtaRefNo(Moduller.Cari, Komut, KaynakSirket)
+                        If HedefRefNo = 0 Then HedefRefNo = DaldefenIGeneral.GetEtaRefNo(Moduller.Cari, Komut, HedefSirket)
 
                         ' The header is written before its lines, and both use the same HedefRefNo
                         ' and HedefFisTipi.
                         CariFis()
                         CariHareket()
                         If KasFisCarRefYaz Then
-                            ' Writes the target number back onto the source voucher. The first
-                            ' UPDATE names the target company. The second has no prefix, so it
-                            ' runs in the connection's current database.
-                            Komut.CommandText = "UPDATE " & HedefSirket & "..KASAFIS SET KASFISTOPCARREFNO='" & HedefRefNo & "' WHERE KASFISREFNO='" & KaynakRefNo & "'" & vbCrLf &
-                                                "UPDATE KASAHAR SET KASHARTOPCARREFNO='" & HedefRefNo & "' WHERE KASHARREFNO='" & KaynakRefNo & "'"
+                            ' Writes the target number back onto the source voucher, header and
+                            ' lines, in the source company.
+                            Komut.CommandText = "UPDATE " & KaynakSirket & "..KASAFIS SET KASFISTOPCARREFNO='" & HedefRefNo & "' WHERE KASFISREFNO='" & KaynakRefNo & "'" & vbCrLf &
+                                                "UPDATE " & KaynakSirket & "..KASAHAR SET KASHARTOPCARREFNO='" & HedefRefNo & "' WHERE KASHARREFNO='" & KaynakRefNo & "'"
                             Komut.ExecuteNonQuery()
                         End If
                         ' Runs only after the header and lines are written, using the account code
@@ -514,15 +513,14 @@ Public Class DaldefenICevir
                         Reader.Close()
                         ' A target number passed by the caller is kept; only 0 asks GetEtaRefNo
                         ' for a number.
-                        If HedefRefNo = 0 Then HedefRefNo = DaldefenIGeneral.GetEtaRefNo(Moduller.Cari, Komut, KaynakSirket)
+                        If HedefRefNo = 0 Then HedefRefNo = DaldefenIGeneral.GetEtaRefNo(Moduller.Cari, Komut, HedefSirket)
 
                         CariFis()
                         CariHareket()
                         If BanFisCarRefYaz Then
-                            ' The first UPDATE names the target company. The second has no prefix,
-                            ' so it runs in the connection's current database.
-                            Komut.CommandText = "UPDATE " & HedefSirket & "..BANKAFIS SET BANFISTOPCARREFNO='" & HedefRefNo & "' WHERE BANFISREFNO='" & KaynakRefNo & "'" & vbCrLf &
-                                                "UPDATE BANKAHAR SET BANHARTOPCARREFNO='" & HedefRefNo & "' WHERE BANHARREFNO='" & KaynakRefNo & "'"
+                            ' Both UPDATEs name the source company, where the voucher is.
+                            Komut.CommandText = "UPDATE " & KaynakSirket & "..BANKAFIS SET BANFISTOPCARREFNO='" & HedefRefNo & "' WHERE BANFISREFNO='" & KaynakRefNo & "'" & vbCrLf &
+                                                "UPDATE " & KaynakSirket & "..BANKAHAR SET BANHARTOPCARREFNO='" & HedefRefNo & "' WHERE BANHARREFNO='" & KaynakRefNo & "'"
                             Komut.ExecuteNonQuery()
                         End If
                         If KartHareket Then DaldefenIEtaMizan.Cari(CarKod, Komut, HedefSirket)

@@ -170,7 +170,7 @@ Public Class DaldefenIGeneral
             ' therefore receives the number as it stood before this increment. Both statements run
             ' on Kmt, so they share whatever transaction the caller has put on it.
             Kmt.CommandText = "UPDATE " & Sirket & "..EVRAKNO SET EVRNO=EVRNO+1 WHERE EVRNOMODUL='" & Modul & "' AND " & vbCrLf &
-                              "EVRSIRANO=(SELECT " & SiraNoAlani & " FROM " & TabloAdi & " WHERE " & FisTipNoAlanı & "='" & FisTipNo & "')"
+                              "EVRSIRANO=(SELECT " & SiraNoAlani & " FROM " & Sirket & ".." & TabloAdi & " WHERE " & FisTipNoAlanı & "='" & FisTipNo & "')"
             Kmt.ExecuteNonQuery()
             Return EvrForm
         Catch ex As Exception
@@ -416,7 +416,7 @@ Public Class DaldefenIGeneral
                 ' When SilinsinMi is set, existing totals for this RefNo and Konu are deleted
                 ' first. The insert below then replaces them rather than adding a duplicate.
                 If SilinsinMi Then
-                    Kmt.CommandText = "DELETE FROM IRSFISTOPLAM WHERE IFTREFNO='" & RefNo & "' AND IFTKONU='" & Konu & "'"
+                    Kmt.CommandText = "DELETE FROM " & Sirket & "..IRSFISTOPLAM WHERE IFTREFNO='" & RefNo & "' AND IFTKONU='" & Konu & "'"
                     Kmt.ExecuteNonQuery()
                 End If
                 ' A DateTime can never be Nothing, so the year-1 test is what turns an unset vade
@@ -431,7 +431,7 @@ Public Class DaldefenIGeneral
                     ' Server always receives a dot decimal separator, for example "1234,50"
                     ' becomes "1234.50". IFTKAYNAK is always written as 6, and IFTBASLIK is
                     ' derived from Konu.
-                    Kmt.CommandText = "INSERT INTO IRSFISTOPLAM(IFTTAR,IFTREFNO,IFTTIPI,IFTGCFLAG," & vbCrLf &
+                    Kmt.CommandText = "INSERT INTO " & Sirket & "..IRSFISTOPLAM(IFTTAR,IFTREFNO,IFTTIPI,IFTGCFLAG," & vbCrLf &
                               "IFTKAYONC,IFTIPTALFLAG,IFTKAYNAK,IFTIADEFLAG,IFTKDVDAHILFLAG,IFTCARKOD," & vbCrLf &
                               "IFTEVRAKNO1,IFTEVRAKNO2,IFTEVRAKNO3,IFTKONU,IFTBASLIK,IFTTUTAR,IFTONCELIK,IFTFORMUL," & vbCrLf &
                               "IFTMATRAH,IFTORAN,IFTKDVORAN,IFTDOVKOD,IFTDOVTUR,IFTDOVTUTAR,IFTVADETAR," & vbCrLf &

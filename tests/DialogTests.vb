@@ -42,6 +42,14 @@ INSERT INTO BOLGE(BOLGEADI,BOLGEFLAG,BOLGEULKE) VALUES ('MARMARA',1,'TR')", "MAS
                    Assert.Equal(3, Find.View(Find.Control(Of GridControl)(all, "GridControl1")).DataRowCount)
                    Pick(all, 2)
                    Assert.Equal("TÜRKİYE", target.Text)
+                   Dim first As New DaldefenFrmIl(target) With {.kod = "TR"}
+                   first.Show()
+                   Ui.Inner(Find.Control(Of GridControl)(first, "GridControl1")).Columns("BOLGEADI").Width = 211
+                   first.Close()
+                   Dim again As New DaldefenFrmIl(target) With {.kod = "TR"}
+                   again.Show()
+                   Assert.Equal(211, Ui.Inner(Find.Control(Of GridControl)(again, "GridControl1")).Columns("BOLGEADI").Width)
+                   again.Close()
                End Sub)
     End Sub
 

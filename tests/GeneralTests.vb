@@ -51,12 +51,16 @@ Public Class GeneralTests
     <Fact>
     Public Sub GetEtaEvrakNoPadsTheNumberAndMovesTheCounterOn()
         Db.Clear("SIRKET01", "EVRAKNO", "FATFISTIP")
+        Db.Clear("SIRKET02", "FATFISTIP")
         Db.Exec("INSERT INTO FATFISTIP(FATFTNO,FATFTEVRAKNO) VALUES (1,7)" & vbCrLf &
-                "INSERT INTO EVRAKNO(EVRNOMODUL,EVRSIRANO,EVRONTAKI,EVRNO,EVRHANEBOY) VALUES (3,7,'FAT',42,6)")
-        Dim cmd = Db.Command()
+                "INSERT INTO EVRAKNO(EVRNOMODUL,EVRSIRANO,EVRONTAKI,EVRNO,EVRHANEBOY) VALUES (3,7,'FAT',42,6)" & vbCrLf &
+                "INSERT INTO EVRAKNO(EVRNOMODUL,EVRSIRANO,EVRONTAKI,EVRNO,EVRHANEBOY) VALUES (3,8,'XYZ',50,4)")
+        Db.Exec("INSERT INTO FATFISTIP(FATFTNO,FATFTEVRAKNO) VALUES (1,8)", "SIRKET02")
+        Dim cmd = Db.Command("SIRKET02")
         Assert.Equal("FAT000042", DaldefenIGeneral.GetEtaEvrakNo(IEnum.Moduller.Fatura, 1, cmd, "SIRKET01"))
         Assert.Equal("FAT000043", DaldefenIGeneral.GetEtaEvrakNo(IEnum.Moduller.Fatura, 1, cmd, "SIRKET01"))
-        Assert.Equal(44, Db.Scalar("SELECT EVRNO FROM EVRAKNO"))
+        Assert.Equal(44, Db.Scalar("SELECT EVRNO FROM EVRAKNO WHERE EVRSIRANO=7"))
+        Assert.Equal(50, Db.Scalar("SELECT EVRNO FROM EVRAKNO WHERE EVRSIRANO=8"))
         Assert.Equal("", DaldefenIGeneral.GetEtaEvrakNo(IEnum.Moduller.Fatura, 2, cmd, "SIRKET01"))
     End Sub
 
@@ -91,7 +95,7 @@ Public Class GeneralTests
     End Sub
 
     Private Shared Sub Toplam(silinsinMi As Boolean, refNo As Integer, vade As Date, tamSayi1 As Integer, aciklama As String)
-        DaldefenIGeneral.SetEtaFisToplam.IrsFisToplam(Db.Command(), "SIRKET01", silinsinMi, New Date(2024, 3, 5), refNo, 2, IEnum.EtaGcFlag.Satis, 0,
+        DaldefenIGeneral.SetEtaFisToplam.IrsFisToplam(Db.Command("SIRKET02"), "SIRKET01", silinsinMi, New Date(2024, 3, 5), refNo, 2, IEnum.EtaGcFlag.Satis, 0,
             IEnum.EtaFlag.Hayir, IEnum.EtaFlag.Hayir, IEnum.EtaFlag.Evet, "C1", "E1", "", "", IEnum.GetIrsFisToplam.IrsFisToplamKonu.TasiyiciUnvani,
             12.5D, 1, "", 0, 0, 0, "", "", 0, vade, tamSayi1, 0, 0, "", aciklama, IEnum.EIrsaliyeTipi.EIrsaliye)
     End Sub

@@ -34,13 +34,14 @@ Public Class ImportTests
         Db.Clear("SIRKET01", "STKFIS", "HARREFNO")
         Dim cmd = Db.Command()
         Import(New DaldefenIImport.Fis, "Stok", cmd, ("STKFISREFNO", 7), ("STKFISTIPI", 2), ("STKFISGCFLAG", IEnum.EtaGcFlag.Satis),
-               ("STKFISCARKOD", "C'1"), ("BrutToplam", 12.5D), ("STKFISKAYNAK", IEnum.Moduller.Fatura))
+               ("STKFISCARKOD", "C'1"), ("BrutToplam", 12.5D), ("NetTutar", 140.25D), ("STKFISKAYNAK", IEnum.Moduller.Fatura))
         Dim header = Row("SELECT * FROM STKFIS WHERE STKFISREFNO=7")
         Assert.Equal(2, header("STKFISTIPI"))
         Assert.Equal(2, header("STKFISGCFLAG"))
         Assert.Equal(3, header("STKFISKAYNAK"))
         Assert.Equal("C'1", header("STKFISCARKOD"))
         Assert.Equal(12.5, header("STKFISTOPBTUT"))
+        Assert.Equal(140.25, header("STKFISTOPNTUT"))
         Assert.Equal(#2024-03-05#, header("STKFISTAR"))
         Import(New DaldefenIImport.Fis, "Stok", cmd, ("STKFISREFNO", 0))
         Assert.Equal(1, Db.Scalar("SELECT COUNT(*) FROM STKFIS WHERE STKFISREFNO=8"))
@@ -63,7 +64,7 @@ Public Class ImportTests
         Db.Clear("SIRKET01", "FATFIS", "HARREFNO")
         Import(New DaldefenIImport.Fis, "Fatura", Db.Command(), ("FATFISREFNO", 12), ("FATFISTIPI", 3), ("FATFISGCFLAG", IEnum.EtaGcFlag.Satis),
                ("FATFISCARKOD", "C1"), ("FATFISGENTOPLAM", 118D), ("FATFISEVRAKNO1", "FAT000001"), ("FATFISEFATFLAG", IEnum.EFaturaTipi.EArsiv),
-               ("FATFISSAAT", "14:05"), ("FATFISVADETAR", #2024-04-30#))
+               ("FATFISSAAT", "14:05"), ("FATFISVADETAR", #2024-04-30#), ("FATFISTEVORAN", 0.75D))
         Dim header = Row("SELECT * FROM FATFIS")
         Assert.Equal(12, header("FATFISREFNO"))
         Assert.Equal(118.0, header("FATFISGENTOPLAM"))
@@ -71,6 +72,7 @@ Public Class ImportTests
         Assert.Equal(2, header("FATFISEFATFLAG"))
         Assert.Equal("14:05", header("FATFISSAAT"))
         Assert.Equal(#2024-04-30#, header("FATFISVADETAR"))
+        Assert.Equal(0.75, header("FATFISTEVORAN"))
     End Sub
 
     <Fact>

@@ -118,7 +118,7 @@ Public Class Fis
                             Parametreler(kmt, STKFISOZKOD1, STKFISOZKOD2, STKFISOZKOD3, STKFISACIKLAMA1, STKFISACIKLAMA2, STKFISACIKLAMA3) & "," & vbNewLine & _
                             Parametreler(kmt, STKFISEVRAKNO1, STKFISEVRAKNO2, STKFISEVRAKNO3) & "," & vbNewLine & _
                             Parametreler(kmt, STKFISDOVTAR.ToString("yyyyMMdd"), STKFISPARTIKOD, STKFISMASMER, BrutToplam.ToString.Replace(",", ".")) & "," & vbNewLine & _
-                            Parametreler(kmt, ToplamIskonto.ToString.Replace(",", "."), CStr(NetTutar), ToplamKdv.ToString.Replace(",", "."), KdvMatrahi.ToString.Replace(",", ".")) & "," & vbNewLine & _
+                            Parametreler(kmt, ToplamIskonto.ToString.Replace(",", "."), NetTutar.ToString.Replace(",", "."), ToplamKdv.ToString.Replace(",", "."), KdvMatrahi.ToString.Replace(",", ".")) & "," & vbNewLine & _
                             Parametreler(kmt, CStr(STKFISSEVNO), STKFISISYKOD, CStr(STKFISOTVFLAG), OtvTutari.ToString.Replace(",", "."), OtvliFisToplami.ToString.Replace(",", ".")) & "," & vbNewLine & _
                             Parametreler(kmt, STKFISDOVKOD, STKFISDOVTUR, DovizKuru.ToString.Replace(",", "."), STKFISDOVTOP.ToString.Replace(",", ".")) & "," & vbNewLine & _
                             Parametreler(kmt, STKFISTRNTAR.ToString("yyyyMMdd"), CStr(STKFISTRNREFNO), CStr(STKFISTRNTIPI)) & ")"
@@ -360,7 +360,7 @@ Public Class Fis
                       Parametreler(Kmt, FATFISSATMASTOP.ToString.Replace(",", "."), FATFISGENMASTOP.ToString.Replace(",", "."), FATFISBRUTTOPLAM.ToString.Replace(",", "."), FATFISKDVMATRAHI.ToString.Replace(",", "."), FATFISKDVTUTARI.ToString.Replace(",", ".")) & "," & vbNewLine & _
                       Parametreler(Kmt, FATFISARATOPLAM.ToString.Replace(",", "."), FATFISKDVALTIINDTOP.ToString.Replace(",", "."), FATFISKDVALTIEKTOP.ToString.Replace(",", "."), FATFISGENTOPLAM.ToString.Replace(",", "."), FATFISTEVTUTAR.ToString.Replace(",", ".")) & "," & vbNewLine & _
                       Parametreler(Kmt, If(FATFISDOVTAR.Year = 1, "", FATFISDOVTAR.ToString("yyyyMMdd")), FATFISDOVKOD, FATFISDOVTUR, FATFISDOVKUR.ToString.Replace(",", "."), FATFISGENDOVTOP.ToString.Replace(",", ".")) & "," & vbNewLine & _
-                      Parametreler(Kmt, CStr(FATFISTEVNO), CStr(FATFISTEVORAN), CStr(FATFISSEVNO), FATFISISYKOD, CStr(FATFISOTVFLAG), CStr(FATFISOTVKDVBLOKAJ)) & "," & vbNewLine & _
+                      Parametreler(Kmt, CStr(FATFISTEVNO), FATFISTEVORAN.ToString.Replace(",", "."), CStr(FATFISSEVNO), FATFISISYKOD, CStr(FATFISOTVFLAG), CStr(FATFISOTVKDVBLOKAJ)) & "," & vbNewLine & _
                       Parametreler(Kmt, FATFISTOPOTV.ToString.Replace(",", "."), FATFISTOPOTUT.ToString.Replace(",", "."), FATFISTCKIMLIKNO, If(FATFISTRNTAR.Year = 1, "", FATFISTRNTAR.ToString("yyyyMMdd")), CStr(FATFISTRNREFNO)) & "," & vbNewLine & _
                       Parametreler(Kmt, CStr(FATFISTRNTIPI), CStr(FATFISEFATFLAG)) & ")"
             Kmt.ExecuteNonQuery()
