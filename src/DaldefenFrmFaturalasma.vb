@@ -18,8 +18,8 @@ Imports System.Data.SqlClient
 Public Class DaldefenFrmFaturalasma
 
     ''' <summary>
-    ''' These numeric values are stored on the invoice as Master.Kaynak and passed to the fiş type
-    ''' list, so they must not be renumbered.
+    ''' These numeric values are stored on the invoice as Master.Kaynak, so they must not be
+    ''' renumbered.
     ''' </summary>
     Enum FatModul As Integer
         Siparis = 17
@@ -36,6 +36,7 @@ Public Class DaldefenFrmFaturalasma
     Private DefaultFisTip As Integer
 
     Private Modul As FatModul
+    Private Tip As IEnum.EtaGcFlag
     ''' <summary>
     ''' Comma-separated list of the selected reference numbers, used in the IN clause. For example,
     ''' references 12, 15 and 20 give "12,15,20".
@@ -132,7 +133,7 @@ Public Class DaldefenFrmFaturalasma
             ' The first row sets the customer and the in/out direction that every other row must
             ' match. A single mismatch aborts the whole form rather than skipping that row.
             Dim Carb As String = FisTable(0)(CarField)
-            Dim Tip As IEnum.EtaGcFlag = FisTable(0)(EFlagField)
+            Tip = FisTable(0)(EFlagField)
             Dim Toplam As Decimal
             For i = 0 To FisTable.Rows.Count - 1
                 If Carb.Trim <> FisTable(i)(CarField).ToString.Trim Then
@@ -238,8 +239,8 @@ Public Class DaldefenFrmFaturalasma
             cmd.Connection = Baglan
             Dim dr As SqlDataReader = Nothing
 
-            ' Orders are checked again because another user may have invoiced one after this form
-            ' loaded. Only the order module is checked.
+            ' Orders and delivery notes are checked again because another user may have invoiced
+            ' one after this form loaded.
             For Each items In References
                 Select Case Modul
                     Case FatModul.SatinAlma
@@ -256,6 +257,18 @@ Public Class DaldefenFrmFaturalasma
                         Else
                             dr.Close()
                         End If
+                    Case FatModul.Irsaliye
+                        cmd.CommandText = "SELECT IRSFISFATFLAG FROM IRSFIS WITH(NOLOCK) WHERE IRSFISREFNO=@IRSFISREFNO"
+                        cmd.Parameters.Clear()
+                        cmd.Parameters.AddWithValue("@IRSFISREFNO", items)
+                        dr = cmd.ExecuteReader
+                        If dr.Read AndAlso dr("IRSFISFATFLAG").ToString = "1" Then
+                            Msg.Mesaj("Faturalaşmış İrsaliye Yeniden Faturalandırılamaz ...", True)
+                            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+                            Exit Sub
+                        End If
+                        dr.Close()
+                        cmd.Parameters.Clear()
                 End Select
             Next
             ' Anything other than OK stops here, before the transaction starts.
@@ -557,6 +570,7 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                 Master.TcKimlikNo = txtTcKimlikNo.Text.Trim
                 Master.FisTipi = txtFatFisTip.Text.Trim
                 Master.Kaynak = Modul
+                Master.GcFlag = Tip
                 Master.Hareket = FaturaHarcets
                 Master.Adres1 = IAD1
                 Master.Adres2 = IAD2
@@ -660,8 +674,9 @@ WHERE SIPFISREFNO='" & i & "'"
 
     Private Sub txtFatFisTip_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFatFisTip.ButtonClick
         Try
-            ' The list receives the fiş type editor itself and the current connection.
-            Dim liste As New DaldefenFisTipListe(Modul, sender, Baglan)
+            ' The list of invoice slip types receives the fiş type editor itself and the current
+            ' connection.
+            Dim liste As New DaldefenFisTipListe(IEnum.Moduller.Fatura, sender, Baglan)
             liste.ShowDialog()
         Catch ex As Exception
         End Try

@@ -21,8 +21,8 @@ Public Class DaldefenIEtaInsert
     ''' <summary>
     ''' Writes the invoice header and one line per FaturaHareket, numbered from 1, and logs it for
     ''' the user. RefNo 0 draws the next invoice ref no and an empty EvrakNo the next document
-    ''' number of the slip type. The header totals are the sums of the lines; a purchase
-    ''' (Kaynak SatinAlma) is written as Alis, everything else as Satis.
+    ''' number of the slip type. The header totals are the sums of the lines; header and lines take
+    ''' the direction of GcFlag.
     ''' </summary>
     Public Function FaturaFisi(ByVal Fatura As FaturaModel) As FaturaResult
         Try
@@ -31,7 +31,6 @@ Public Class DaldefenIEtaInsert
                 DaldefenIGeneral.SetEtaRefNo(IEnum.Moduller.Fatura, Kmt, Sirket, Fatura.RefNo + 1)
             End If
             If Fatura.EvrakNo = "" Then Fatura.EvrakNo = DaldefenIGeneral.GetEtaEvrakNo(IEnum.Moduller.Fatura, Fatura.FisTipi, Kmt, Sirket)
-            Dim GcFlag As IEnum.EtaGcFlag = If(Fatura.Kaynak = IEnum.Moduller.SatinAlma, IEnum.EtaGcFlag.Alis, IEnum.EtaGcFlag.Satis)
             Dim Satirlar As List(Of FaturaHareket) = If(Fatura.Hareket, New List(Of FaturaHareket))
             Dim MalToplam As Decimal = Satirlar.Sum(Function(h) h.ToplamTutar)
             Dim Indirim As Decimal = Satirlar.Sum(Function(h) h.ToplamInd)
@@ -40,7 +39,7 @@ Public Class DaldefenIEtaInsert
             Dim DovToplam As Decimal = Satirlar.Sum(Function(h) h.DovTutar)
             Dim KdvDahil As IEnum.EtaFlag = If(Fatura.KdvDahilFlag, IEnum.EtaFlag.Evet, IEnum.EtaFlag.Hayir)
 
-            Call New DaldefenIImport.Fis().Fatura(FATFISTAR:=Fatura.Tarih, FATFISREFNO:=Fatura.RefNo, FATFISTIPI:=Fatura.FisTipi, FATFISGCFLAG:=GcFlag,
+            Call New DaldefenIImport.Fis().Fatura(FATFISTAR:=Fatura.Tarih, FATFISREFNO:=Fatura.RefNo, FATFISTIPI:=Fatura.FisTipi, FATFISGCFLAG:=Fatura.GcFlag,
                 FATFISKAYONC:=0, FATFISIPTALFLAG:=IEnum.EtaFlag.Hayir, FATFISKAYNAK:=Fatura.Kaynak, FATFISSTKREFNO:=0, FATFISCARREFNO:=0,
                 FATFISMUHREFNO:=0, FATFISKASREFNO:=0, FATFISBANREFNO:=0, FATFISKAPFLAG:=Fatura.KapaliFatura, FATFISBASFLAG:=IEnum.EtaFlag.Hayir,
                 FATFISOZELFIS:=IEnum.EtaFlag.Hayir, FATFISDEPOFLAG:=IEnum.EtaFlag.Hayir, FATFISIADEFLAG:=IEnum.EtaFlag.Hayir,
@@ -67,7 +66,7 @@ Public Class DaldefenIEtaInsert
             For Sira As Integer = 0 To Satirlar.Count - 1
                 Dim h As FaturaHareket = Satirlar(Sira)
                 Call New DaldefenIImport.Hareket().Fatura(FATHARTAR:=Fatura.Tarih, FATHARREFNO:=Fatura.RefNo, FATHARTIPI:=Fatura.FisTipi,
-                    FATHARGCFLAG:=GcFlag, FATHARKAYONC:=0, FATHARIPTALFLAG:=IEnum.EtaFlag.Hayir, FATHARKAYNAK:=Fatura.Kaynak,
+                    FATHARGCFLAG:=Fatura.GcFlag, FATHARKAYONC:=0, FATHARIPTALFLAG:=IEnum.EtaFlag.Hayir, FATHARKAYNAK:=Fatura.Kaynak,
                     FATHARIADE:=IEnum.EtaFlag.Hayir, FATHARCARKOD:=Fatura.CarKod, FATHARSIRANO:=Sira + 1, FATHARKODTIP:=h.KodTipi,
                     FATHARSTKKOD:=h.UrunKod, FATHARSTKCINS:=h.UrunCinsi, FATHARSTKBRM:=h.UrunBirim, FATHARDEPOKOD:=h.DepoKod,
                     FATHARBARKOD:=h.BarKod, FATHAROZDESKOD:=h.OzdesKod, FATHARBENZERKOD:=h.BenzerKod, FATHARMIKTAR:=h.Miktar,

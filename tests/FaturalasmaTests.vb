@@ -118,6 +118,8 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
     <Fact>
     Public Sub WhatTheDialogChecksLeavesTheDatabaseUnchanged()
         Seed()
+        Db.Exec("INSERT INTO IRSFIS(IRSFISREFNO,IRSFISCARKOD,IRSFISGCFLAG,IRSFISFATKONT,IRSFISFATFLAG,IRSFISFATREFNO) VALUES (203,'C1',2,1,1,55)
+INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKTAR) VALUES (203,1,1,'S5',1)")
         Dim before = Snapshot()
         Ui.Run(Sub()
                    For Each refused In {({999}, "Faturalaşacak Kayıt Bulunamadı ..."), ({101, 103}, "Carileri Farklı Fiş Seçimi Yapılmış ..."),
@@ -144,6 +146,11 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
                    Ui.Click("Cancel")
                    Save(late)
                    Assert.NotEqual(DialogResult.OK, late.DialogResult)
+
+                   Dim invoiced = Open({201, 203}, DaldefenFrmFaturalasma.FatModul.Irsaliye)
+                   Ui.Click("OK")
+                   Save(invoiced)
+                   Assert.Equal("Faturalaşmış İrsaliye Yeniden Faturalandırılamaz ...", Ui.Boxes.Last().Text)
                End Sub)
         Assert.Equal(before, Snapshot())
     End Sub
@@ -166,23 +173,41 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
     End Sub
 
     <Fact>
-    Public Sub TheSlipTypeButtonOpensTheListOfTheModule()
+    Public Sub TheSlipTypeButtonListsInvoiceSlipTypesAndThePickedOneNumbersTheInvoice()
         Seed()
-        Db.Clear(Sirket, "SIPFISTIP")
-        Db.Exec("INSERT INTO SIPFISTIP(SIPFTNO) VALUES (8)
-INSERT INTO SIPFISTIP(SIPFTNO) VALUES (9)")
+        Db.Exec("INSERT INTO FATFISTIP(FATFTNO,FATFTEVRAKNO) VALUES (8,6)
+INSERT INTO EVRAKNO(EVRNOMODUL,EVRSIRANO,EVRONTAKI,EVRNO,EVRHANEBOY) VALUES (3,6,'XYZ',20,4)")
         Ui.Run(Sub()
                    Dim dialog = Open({101}, DaldefenFrmFaturalasma.FatModul.Siparis)
                    Dim slipType = Find.Control(Of ButtonEdit)(dialog, "txtFatFisTip")
                    Ui.Answer(Sub(list)
-                                 Assert.Equal("Sipariş Fiş Tip Listesi", list.Text)
-                                 Dim grid = Find.Control(Of GridControl)(list, "GridControl9")
+                                 Assert.Equal("Fatura Fiş Tip Listesi", list.Text)
+                                 Dim grid = Find.Control(Of GridControl)(list, "GridControl3")
                                  Find.View(grid).FocusedRowHandle = 1
                                  Ui.Press(grid, Keys.Enter)
                              End Sub)
                    slipType.Controls.OfType(Of Button)().Single().PerformClick()
-                   Assert.Equal("9", slipType.Text)
+                   Assert.Equal("8", slipType.Text)
+                   Ui.Click("OK")
+                   Ui.Click("OK")
+                   Save(dialog)
                End Sub)
+        Assert.Equal("XYZ0020", Db.Scalar("SELECT FATFISEVRAKNO1 FROM FATFIS WHERE FATFISTIPI=8"))
+    End Sub
+
+    <Fact>
+    Public Sub APurchaseOrderBecomesAPurchaseInvoice()
+        Seed()
+        Db.Exec("INSERT INTO SIPHAR(SIPHARREFNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARMIKTAR,SIPHARTUTAR) VALUES (104,1,'S6',1,10)")
+        Ui.Run(Sub()
+                   Dim dialog = Open({104}, DaldefenFrmFaturalasma.FatModul.Siparis)
+                   Assert.Equal("1", Find.Control(Of ButtonEdit)(dialog, "txtFatFisTip").Text)
+                   Ui.Click("OK")
+                   Ui.Click("OK")
+                   Save(dialog)
+               End Sub)
+        Assert.Equal(1, Db.Scalar("SELECT FATFISGCFLAG FROM FATFIS WHERE FATFISREFNO=41"))
+        Assert.Equal(1, Db.Scalar("SELECT FATHARGCFLAG FROM FATHAR WHERE FATHARREFNO=41"))
     End Sub
 End Class
 

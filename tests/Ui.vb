@@ -106,7 +106,13 @@ Friend Module Ui
             Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
             Boxes.Add(New Shown With {.Caption = dialog.Text, .Text = CStr(text)})
         End If
-        Pending.Dequeue()(dialog)
+        Try
+            Pending.Dequeue()(dialog)
+        Catch ex As Exception
+            ' A failing answer fails the test and closes its dialog, so the code goes on.
+            Unexpected = dialog.Text & ": " & ex.Message
+            dialog.Close()
+        End Try
     End Sub
 
     ''' <summary>A key pressed in the grid, as its DataGridView receives it.</summary>

@@ -7,6 +7,7 @@ Public Class FaturaModel
     Public Property RefNo As Integer
     Public Property FisTipi As Integer
     Public Property Kaynak As LanmeTo.IEnum.Moduller
+    Public Property GcFlag As LanmeTo.IEnum.EtaGcFlag
     Public Property Tarih As Date
     Public Property Saat As String
     Public Property VadeTar As Date
