@@ -1,6 +1,5 @@
 ' Stand-in for SQL Server: runs T-SQL batches on SQLite with SQL Server's meaning (variables,
 ' cross-database names, UPDATE ... FROM, string +, transactions), one file per database.
-Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Microsoft.Data.Sqlite
@@ -26,20 +25,22 @@ Public Class Result
     Public Rows As New List(Of Object())
     Public RowCount As Long = -1
     Public ErrorMessage As String
+    Public ErrorNumber As Integer = 50000
 End Class
 
 ''' <summary>The data folder: one SQLite file per database name, made from schema.sql on first use.</summary>
 Public Class Store
     Public ReadOnly Folder As String
     Private ReadOnly Schema As String
-    Public ReadOnly DateColumns As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+    ''' <summary>The type of every INT, FLOAT and DATETIME column by name; names are unique to their type.</summary>
+    Public ReadOnly ColumnTypes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
     Public Sub New(folder As String, schemaPath As String)
         Me.Folder = folder
         Directory.CreateDirectory(folder)
         Schema = File.ReadAllText(schemaPath)
-        For Each m As Match In Regex.Matches(Schema, "(\w+)\s+DATETIME\b", RegexOptions.IgnoreCase)
-            DateColumns.Add(m.Groups(1).Value)
+        For Each m As Match In Regex.Matches(Schema, "(\w+)\s+(INT|FLOAT|DATETIME)\b", RegexOptions.IgnoreCase)
+            ColumnTypes(m.Groups(1).Value) = m.Groups(2).Value.ToUpperInvariant()
         Next
     End Sub
 
@@ -103,6 +104,19 @@ Public Class Engine
         Transaction?.Dispose()
         Connection?.Dispose()
     End Sub
+
+    ''' <summary>"INT", "FLOAT" or "DATETIME" for a column of that type, else Nothing.</summary>
+    Public Function ColumnType(name As String) As String
+        Dim type As String = Nothing
+        Return If(Store.ColumnTypes.TryGetValue(name, type), type, Nothing)
+    End Function
+
+    ''' <summary>A variable's declared type, lower case; a parameter from the client is nvarchar.</summary>
+    Public Function VariableType(name As String) As String
+        Dim v As Variable = Nothing
+        If Not Variables.TryGetValue(name.TrimStart("@"c), v) OrElse v.Type = "" Then Return "nvarchar"
+        Return v.Type.ToLowerInvariant()
+    End Function
 
     Private Function Command(sql As String) As SqliteCommand
         Dim cmd = Connection.CreateCommand()
@@ -189,10 +203,12 @@ Public Class Engine
         For Each batch In DirectCast(script, TSqlScript).Batches
             For Each statement In batch.Statements
                 Try
+                    Functions.LastError = Nothing
                     Dim result = Execute(statement, tokens)
                     If result IsNot Nothing Then results.Add(result)
                 Catch ex As Exception
-                    results.Add(New Result With {.ErrorMessage = ex.Message})
+                    Dim refused = If(TryCast(ex, Functions.ConversionError), Functions.LastError)
+                    results.Add(New Result With {.ErrorMessage = If(refused?.Message, ex.Message), .ErrorNumber = If(refused?.Number, 50000)})
                     Return results
                 End Try
             Next
@@ -233,7 +249,7 @@ Public Class Engine
                     End If
                     Return Nothing
                 End If
-                Return Query(t.Text(statement))
+                Return Query(t.Text(statement), Unnamed(DirectCast(statement, SelectStatement).QueryExpression))
             Case TypeOf statement Is UpdateStatement AndAlso DirectCast(statement, UpdateStatement).UpdateSpecification.FromClause IsNot Nothing
                 Return UpdateFrom(DirectCast(statement, UpdateStatement).UpdateSpecification, t)
             Case TypeOf statement Is BeginTransactionStatement
@@ -266,7 +282,7 @@ Public Class Engine
             Dim s = Functions.ToText(value)
             v.Value = If(v.Length >= 0 AndAlso s.Length > v.Length, s.Substring(0, v.Length), s)
         ElseIf v.Type = "FLOAT" OrElse v.Type = "DECIMAL" OrElse v.Type = "NUMERIC" OrElse v.Type = "MONEY" Then
-            v.Value = Convert.ToDouble(value, CultureInfo.InvariantCulture)
+            v.Value = Functions.ToDouble(value)
         Else
             v.Value = value
         End If
@@ -278,7 +294,22 @@ Public Class Engine
         End Using
     End Function
 
-    Private Function Query(sql As String) As Result
+    ''' <summary>The result columns that SQL Server leaves unnamed: expressions with no alias.</summary>
+    Private Shared Function Unnamed(query As QueryExpression) As HashSet(Of Integer)
+        Dim columns As New HashSet(Of Integer)
+        While TypeOf query Is BinaryQueryExpression OrElse TypeOf query Is QueryParenthesisExpression
+            query = If(TryCast(query, BinaryQueryExpression)?.FirstQueryExpression, TryCast(query, QueryParenthesisExpression)?.QueryExpression)
+        End While
+        Dim spec = TryCast(query, QuerySpecification)
+        If spec Is Nothing OrElse spec.SelectElements.Any(Function(e) TypeOf e Is SelectStarExpression) Then Return columns
+        For i = 0 To spec.SelectElements.Count - 1
+            Dim element = TryCast(spec.SelectElements(i), SelectScalarExpression)
+            If element IsNot Nothing AndAlso element.ColumnName Is Nothing AndAlso Not TypeOf element.Expression Is ColumnReferenceExpression Then columns.Add(i)
+        Next
+        Return columns
+    End Function
+
+    Private Function Query(sql As String, Optional unnamed As HashSet(Of Integer) = Nothing) As Result
         Using cmd = Command(sql)
             Using reader = cmd.ExecuteReader()
                 Dim result As New Result
@@ -304,7 +335,7 @@ Public Class Engine
                 End If
                 result.Columns = New List(Of Column)
                 For i = 0 To reader.FieldCount - 1
-                    Dim column As New Column With {.Name = reader.GetName(i), .Kind = KindOf(declared(i), reader.GetName(i), result.Rows, i)}
+                    Dim column As New Column With {.Name = If(unnamed IsNot Nothing AndAlso unnamed.Contains(i), "", reader.GetName(i)), .Kind = KindOf(declared(i), reader.GetName(i), result.Rows, i)}
                     result.Columns.Add(column)
                     For Each row In result.Rows
                         row(i) = Functions.AsKind(row(i), column.Kind)
@@ -332,7 +363,7 @@ Public Class Engine
         If declared = "BIGINT" Then Return ColumnKind.BigInt
         If declared.Contains("INT") Then Return ColumnKind.Int
         If declared <> "" Then Return ColumnKind.Float
-        If Store.DateColumns.Contains(name) Then Return ColumnKind.DateTime
+        If ColumnType(name) = "DATETIME" Then Return ColumnKind.DateTime
         Dim values = rows.Select(Function(r) r(i)).Where(Function(v) v IsNot Nothing).ToList()
         If values.Any(Function(v) TypeOf v Is String OrElse TypeOf v Is Byte()) Then Return ColumnKind.Text
         If values.Any(Function(v) TypeOf v Is Double) Then Return ColumnKind.Float

@@ -216,7 +216,7 @@ Public Class Session
         Dim failed = False
         For Each result In results
             If result.ErrorMessage IsNot Nothing Then
-                w.ErrorToken(50000, result.ErrorMessage)
+                w.ErrorToken(result.ErrorNumber, result.ErrorMessage)
                 w.Done(doneToken, &H2 Or &H1, 0, 0)
                 failed = True
                 Exit For

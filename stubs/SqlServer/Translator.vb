@@ -1,6 +1,7 @@
 ' Stand-in for SQL Server: turns one parsed T-SQL statement into SQLite text, token by token, with
 ' rules for the fragments whose meaning differs (names across databases, table hints, +, TOP,
-' ISNULL, DELETE without FROM, ORDER BY in INSERT ... SELECT, SELECT @v = ...).
+' ISNULL, DELETE without FROM, ORDER BY in INSERT ... SELECT, SELECT @v = ..., text written to or
+' compared with a typed column).
 Imports System.Text
 Imports Microsoft.SqlServer.TransactSql.ScriptDom
 
@@ -81,6 +82,24 @@ Public Class Translator
         Return Engine.Prefix(obj.DatabaseIdentifier?.Value) & """" & obj.BaseIdentifier.Value & """"
     End Function
 
+    ''' <summary>
+    ''' A value written to the column, or text compared with a number column, goes through
+    ''' TSQL_CONVERT, which converts text as SQL Server does or fails with its error.
+    ''' </summary>
+    Private Sub Convert(value As ScalarExpression, column As ColumnReferenceExpression, Optional numbersOnly As Boolean = False)
+        If column Is Nothing OrElse value Is Nothing Then Return
+        Dim type = Engine.ColumnType(column.MultiPartIdentifier.Identifiers.Last().Value)
+        If type Is Nothing OrElse (numbersOnly AndAlso type = "DATETIME") Then Return
+        Dim literal = TryCast(value, StringLiteral)
+        Dim variable = TryCast(value, VariableReference)
+        Dim source = If(literal IsNot Nothing, If(literal.IsNational, "nvarchar", "varchar"), If(variable IsNot Nothing, Engine.VariableType(variable.Name), "varchar"))
+        AddRule(value, Function() "TSQL_CONVERT('" & type & "', " & Text(value) & ", '" & source & "')")
+    End Sub
+
+    Private Sub Compare(column As ScalarExpression, value As ScalarExpression)
+        If TypeOf value Is StringLiteral OrElse TypeOf value Is VariableReference Then Convert(value, TryCast(column, ColumnReferenceExpression), True)
+    End Sub
+
     Private Function Range(first As Integer, last As Integer) As String
         Return If(first > last, "", Emit(first, last))
     End Function
@@ -123,6 +142,25 @@ Public Class Translator
             Dim source = TryCast(node.InsertSource, SelectInsertSource)
             Dim order = source?.Select?.OrderByClause
             If order IsNot Nothing Then T.AddRule(order, Function() "")
+            Dim query = TryCast(source?.Select, QuerySpecification)
+            Dim values = TryCast(node.InsertSource, ValuesInsertSource)
+            For i = 0 To node.Columns.Count - 1
+                If query IsNot Nothing AndAlso i < query.SelectElements.Count Then T.Convert(TryCast(query.SelectElements(i), SelectScalarExpression)?.Expression, node.Columns(i))
+                For Each row In If(values?.RowValues, New List(Of RowValue))
+                    If i < row.ColumnValues.Count Then T.Convert(row.ColumnValues(i), node.Columns(i))
+                Next
+            Next
+            MyBase.ExplicitVisit(node)
+        End Sub
+
+        Public Overrides Sub ExplicitVisit(node As AssignmentSetClause)
+            T.Convert(node.NewValue, node.Column)
+            MyBase.ExplicitVisit(node)
+        End Sub
+
+        Public Overrides Sub ExplicitVisit(node As BooleanComparisonExpression)
+            T.Compare(node.FirstExpression, node.SecondExpression)
+            T.Compare(node.SecondExpression, node.FirstExpression)
             MyBase.ExplicitVisit(node)
         End Sub
 
