@@ -225,8 +225,8 @@ Public Class DaldefenFrmFaturalasma
     End Sub
 
     ''' <summary>
-    ''' Re-checks the orders, asks for confirmation, creates the invoice and marks the orders as
-    ''' invoiced, all in one transaction.
+    ''' Re-checks the orders or delivery notes, asks for confirmation, creates the invoice and marks
+    ''' them as invoiced, all in one transaction.
     ''' </summary>
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Try
