@@ -207,7 +207,7 @@ Public Class Engine
                     Dim result = Execute(statement, tokens)
                     If result IsNot Nothing Then results.Add(result)
                 Catch ex As Exception
-                    Dim refused = If(TryCast(ex, Functions.ConversionError), Functions.LastError)
+                    Dim refused = Functions.LastError
                     results.Add(New Result With {.ErrorMessage = If(refused?.Message, ex.Message), .ErrorNumber = If(refused?.Number, 50000)})
                     Return results
                 End Try
