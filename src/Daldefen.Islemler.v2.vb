@@ -25,14 +25,14 @@ Public Class DaldefenICalculation
                     En /= 100
                     Boy /= 100
                 Case BirimCinsi.DesiMetre
-                    En *= CDec("10")
-                    Boy *= CDec("10")
+                    En /= CDec("10")
+                    Boy /= CDec("10")
                 Case BirimCinsi.Metre
                     En = En
                     Boy = Boy
                 Case BirimCinsi.MiliMetre
-                    En *= CDec("1000")
-                    Boy *= CDec("1000")
+                    En /= CDec("1000")
+                    Boy /= CDec("1000")
             End Select
             Dim Sonuc As Decimal = 0
             ' A DonusBirimi outside these four cases returns 0.
@@ -40,12 +40,11 @@ Public Class DaldefenICalculation
                 Case BirimCinsi.Metre
                     Sonuc = (En * Boy)
                 Case BirimCinsi.SantiMetre
-                    Sonuc = (((En * Boy)) * 100)
+                    Sonuc = (((En * Boy)) * 10000)
                 Case BirimCinsi.DesiMetre
-                    ' CDec parses this string with the current culture's number format.
-                    Sonuc = (((En * Boy)) / CDec("0,10"))
+                    Sonuc = (((En * Boy)) * 100)
                 Case BirimCinsi.MiliMetre
-                    Sonuc = (((En * Boy)) / CDec("0,00010"))
+                    Sonuc = (((En * Boy)) * 1000000)
             End Select
 
             Return (Sonuc)
@@ -78,28 +77,28 @@ Public Class DaldefenICalculation
                     Boy /= 100
                     Yukseklik /= 100
                 Case BirimCinsi.DesiMetre
-                    En *= CDec("10")
-                    Boy *= CDec("10")
-                    Yukseklik *= CDec("10")
+                    En /= CDec("10")
+                    Boy /= CDec("10")
+                    Yukseklik /= CDec("10")
                 Case BirimCinsi.Metre
                     En = En
                     Boy = Boy
                     Yukseklik = Yukseklik
                 Case BirimCinsi.MiliMetre
-                    En *= CDec("1000")
-                    Boy *= CDec("1000")
-                    Yukseklik *= CDec("1000")
+                    En /= CDec("1000")
+                    Boy /= CDec("1000")
+                    Yukseklik /= CDec("1000")
             End Select
             Dim Sonuc As Decimal = 0
             Select Case DonusBirimi
                 Case BirimCinsi.Metre
                     Sonuc = (En * Boy) * Yukseklik
                 Case BirimCinsi.SantiMetre
-                    Sonuc = (((En * Boy) * Yukseklik) * 100)
+                    Sonuc = (((En * Boy) * Yukseklik) * 1000000)
                 Case BirimCinsi.DesiMetre
-                    Sonuc = (((En * Boy) * Yukseklik) / CDec("0,10"))
+                    Sonuc = (((En * Boy) * Yukseklik) * 1000)
                 Case BirimCinsi.MiliMetre
-                    Sonuc = (((En * Boy) * Yukseklik) / CDec("0,00010"))
+                    Sonuc = (((En * Boy) * Yukseklik) * 1000000000)
             End Select
 
             Return (Sonuc)

@@ -4,13 +4,21 @@ Public Class CalculationTests
     <Fact>
     Public Sub M2ConvertsInputAndOutputUnits()
         Assert.Equal(1D, Hesap.m2(250, 40, DaldefenICalculation.BirimCinsi.SantiMetre, DaldefenICalculation.BirimCinsi.Metre))
-        ' CDec("0,10") reads 0.10 only under the Turkish culture the program's users run.
-        Assert.Equal(20D, Hesap.m2(2, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.DesiMetre))
+        Assert.Equal(1D, Hesap.m2(25, 4, DaldefenICalculation.BirimCinsi.DesiMetre, DaldefenICalculation.BirimCinsi.Metre))
+        Assert.Equal(1D, Hesap.m2(2500, 400, DaldefenICalculation.BirimCinsi.MiliMetre, DaldefenICalculation.BirimCinsi.Metre))
+        Assert.Equal(20000D, Hesap.m2(2, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.SantiMetre))
+        Assert.Equal(200D, Hesap.m2(2, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.DesiMetre))
+        Assert.Equal(2000000D, Hesap.m2(2, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.MiliMetre))
     End Sub
 
     <Fact>
     Public Sub M3MultipliesThreeSizes()
         Assert.Equal(0.1D, Hesap.m3(200, 50, 10, DaldefenICalculation.BirimCinsi.SantiMetre, DaldefenICalculation.BirimCinsi.Metre))
+        Assert.Equal(0.1D, Hesap.m3(20, 5, 1, DaldefenICalculation.BirimCinsi.DesiMetre, DaldefenICalculation.BirimCinsi.Metre))
+        Assert.Equal(0.1D, Hesap.m3(2000, 500, 100, DaldefenICalculation.BirimCinsi.MiliMetre, DaldefenICalculation.BirimCinsi.Metre))
+        Assert.Equal(2000000D, Hesap.m3(2, 1, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.SantiMetre))
+        Assert.Equal(2000D, Hesap.m3(2, 1, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.DesiMetre))
+        Assert.Equal(2000000000D, Hesap.m3(2, 1, 1, DaldefenICalculation.BirimCinsi.Metre, DaldefenICalculation.BirimCinsi.MiliMetre))
     End Sub
 
     <Fact>
