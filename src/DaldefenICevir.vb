@@ -146,6 +146,7 @@ Public Class DaldefenICevir
             ''' HedefRefNo. Each payment read must finish before the next statement is set on Kmt.
             ''' </summary>
             Public Sub CariHareket()
+                Dim Reader As SqlDataReader = Nothing
                 Try
                     ' The invoice line always gets sequence 1, type number 1 and code 'FATURA'. It
                     ' reverses the direction: FATFISGCFLAG 1 becomes 2, and anything else becomes
@@ -176,7 +177,7 @@ Public Class DaldefenICevir
                     Kmt.CommandText = "select TOP 1 FFTTUTAR,FFTTAMSAYI2 from " & KaynakSirket & "..FATFISTOPLAM WHERE FFTREFNO='" & KaynakRefNo & "' and FFTKONU=2001"
                     ' The reader must be closed before the same connection runs another command.
                     ' That is why both branches below close it before anything else executes.
-                    Dim Reader As SqlDataReader = Kmt.ExecuteReader
+                    Reader = Kmt.ExecuteReader
                     If Reader.Read Then
                         ' Payment type 6 is stored as 8, and any other value passes through
                         ' unchanged. A NULL or non-numeric FFTTAMSAYI2 makes CInt throw.
@@ -241,8 +242,10 @@ Public Class DaldefenICevir
                         Reader.Close()
                     End If
                 Catch ex As Exception
-                    ' The failing SQL text is appended to the message so the statement can be
-                    ' inspected. The new exception carries only that text.
+                    ' A payment row that fails to convert leaves its reader open; it is closed so
+                    ' the connection stays usable. The failing SQL text is appended to the message
+                    ' so the statement can be inspected. The new exception carries only that text.
+                    If Reader IsNot Nothing Then Reader.Close()
                     Throw New Exception(ex.Message & vbCrLf & Kmt.CommandText)
                 End Try
             End Sub
@@ -276,8 +279,8 @@ Public Class DaldefenICevir
             End Sub
         End Class
         ''' <summary>
-        ''' Irsaliye never sets Kaynak. Its SQL writes whatever Kaynak the last Fatura constructor
-        ''' stored, or the default of Moduller if no Fatura was built.
+        ''' Irsaliye sets the Shared Kaynak to Moduller.Irsaliye, so its rows record the delivery-note
+        ''' module whatever a Fatura built earlier stored.
         ''' </summary>
         Public Class Irsaliye
             Public Sub New(_Kmt As SqlCommand, _KaynakSirket As String, _KaynakRefNo As Integer, _HedefSirket As String, _HedefRefNo As Integer _
@@ -288,6 +291,7 @@ Public Class DaldefenICevir
                 HedefSirket = _HedefSirket
                 HedefRefNo = _HedefRefNo
                 HedefFisTipi = _HedefFisTipi
+                Kaynak = Moduller.Irsaliye
             End Sub
             Public Sub StokHareket()
                 Try
@@ -462,7 +466,7 @@ Public Class DaldefenICevir
                                         "CARFISDOVKOD,CARFISDOVTUR,CARFISDOVKUR,CARFISKARTDOVTOP,CARFISTRNTAR,CARFISTRNREFNO,CARFISTRNTIPI)" & vbCrLf & vbCrLf &
                                         "SELECT KASFISTAR,@CARREFNO KASFISREFNO,@CARFISTIP KASFISTIPI,KASFISKAYONC,KASFISOZELFIS,KASFISKAYNAK,0 KASFISKARREFNO,0 KASFISMUHREFNO," & vbCrLf &
                                         "@CARKOD KASFISCARKOD,@CARUNVAN KASFISCARUNVAN,'' KASFISCARKARSIKOD,'' KASFISCARKARSIUNVAN,KASFISOZKOD1,KASFISOZKOD2,KASFISOZKOD3," & vbCrLf &
-                                        "KASFISACIKLAMA1,KASFISACIKLAMA2,KASFISACIKLAMA3,KASFISEVRAKNO1,KASFISEVRAKNO1,KASFISEVRAKNO3,KASFISDOVTAR," & vbCrLf &
+                                        "KASFISACIKLAMA1,KASFISACIKLAMA2,KASFISACIKLAMA3,KASFISEVRAKNO1,KASFISEVRAKNO2,KASFISEVRAKNO3,KASFISDOVTAR," & vbCrLf &
                                         "CASE WHEN KASFISGCFLAG=1 THEN KASFISBORCTOP ELSE 0 END KASFISBORCTOP,CASE WHEN KASFISGCFLAG=2 THEN KASFISALACAKTOP ELSE 0 END KASFISALACAKTOP," & vbCrLf &
                                         "CASE WHEN KASFISGCFLAG=1 THEN KASFISDOVBORCTOP ELSE 0 END KASFISDOVBORCTOP,CASE WHEN KASFISGCFLAG=2 THEN  KASFISDOVALACAKTOP ELSE 0 END KASFISDOVALACAKTOP,KASFISHAZKOD,KASFISHAZTAR,KASFISHAZNOT,KASFISKONTKOD," & vbCrLf &
                                         "KASFISKONTTAR,KASFISKONTNOT,KASFISONAYKOD,KASFISONAYTAR,KASFISONAYNOT,KASFISMASMER,@CARREFNO KASFISTOPREFNO,KASFISSEVNO,KASFISISYKOD," & vbCrLf &
@@ -578,7 +582,7 @@ Public Class DaldefenICevir
                                         "CARFISDOVKOD,CARFISDOVTUR,CARFISDOVKUR,CARFISKARTDOVTOP,CARFISTRNTAR,CARFISTRNREFNO,CARFISTRNTIPI)" & vbCrLf &
                                         "SELECT BANFISTAR,@CARREFNO BANFISREFNO,@CARFISTIP BANFISTIPI,BANFISKAYONC,BANFISOZELFIS,39 BANFISKAYNAK,0 BANFISKARREFNO,0 BANFISMUHREFNO," & vbCrLf &
                                         "@CARKOD BANFISCARKOD,@CARUNVAN BANFISCARUNVAN,'' BANFISCARKARSIKOD,'' BANFISCARKARSIUNVAN,BANFISOZKOD1,BANFISOZKOD2,BANFISOZKOD3," & vbCrLf &
-                                        "BANFISACIKLAMA1,BANFISACIKLAMA2,BANFISACIKLAMA3,BANFISEVRAKNO1,BANFISEVRAKNO1,BANFISEVRAKNO3,BANFISDOVTAR," & vbCrLf &
+                                        "BANFISACIKLAMA1,BANFISACIKLAMA2,BANFISACIKLAMA3,BANFISEVRAKNO1,BANFISEVRAKNO2,BANFISEVRAKNO3,BANFISDOVTAR," & vbCrLf &
                                         "CASE WHEN BANFISGCFLAG=1 THEN 0 ELSE BANFISBORCTOP END BANFISBORCTOP,CASE WHEN BANFISGCFLAG=2 THEN 0 ELSE BANFISALACAKTOP END BANFISALACAKTOP," & vbCrLf &
                                         "CASE WHEN BANFISGCFLAG=1 THEN 0 ELSE BANFISDOVBORCTOP END BANFISDOVBORCTOP,CASE WHEN BANFISGCFLAG=2 THEN 0 ELSE BANFISDOVALACAKTOP END BANFISDOVALACAKTOP,BANFISHAZKOD,BANFISHAZTAR,BANFISHAZNOT,BANFISKONTKOD," & vbCrLf &
                                         "BANFISKONTTAR,BANFISKONTNOT,BANFISONAYKOD,BANFISONAYTAR,BANFISONAYNOT,BANFISMASMER,@CARREFNO BANFISTOPREFNO,BANFISSEVNO,BANFISISYKOD," & vbCrLf &

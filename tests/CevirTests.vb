@@ -74,16 +74,20 @@ INSERT INTO FATFISTOPLAM(FFTREFNO,FFTKONU,FFTTUTAR,FFTTAMSAYI2) VALUES (10,2002,
         Db.Exec("INSERT INTO IRSFIS(IRSFISREFNO,IRSFISTAR,IRSFISGCFLAG,IRSFISCARKOD,IRSFISBRUTTOPLAM) VALUES (20,'20240306',1,'C2',40)
 INSERT INTO IRSHAR(IRSHARREFNO,IRSHARKODTIP,IRSHARSIRANO,IRSHARSTKKOD,IRSHARMIKTAR) VALUES (20,1,1,'S9',4)
 INSERT INTO IRSHAR(IRSHARREFNO,IRSHARKODTIP,IRSHARSIRANO,IRSHARSTKKOD,IRSHARMIKTAR) VALUES (20,2,2,'H9',1)")
+        ' An invoice copy built first leaves its own module in the shared settings.
+        Dim earlier As New DaldefenICevir.Eta.Fatura(Db.Command(), "SIRKET01", 10, "SIRKET02", 77, 5, IEnum.Moduller.Fatura)
         Dim copy As New DaldefenICevir.Eta.Irsaliye(Db.Command(), "SIRKET01", 20, "SIRKET02", 88, 4)
         copy.StokHareket()
         copy.StokFis()
         Dim line = Db.Rows("SELECT * FROM STKHAR", "SIRKET02").Rows.Cast(Of DataRow).Single()
+        Assert.Equal(6, line("STKHARKAYNAK"))
         Assert.Equal("S9", line("STKHARSTKKOD"))
         Assert.Equal(4.0, line("STKHARMIKTAR"))
         Assert.Equal(88, line("STKHARREFNO"))
         Dim header = Db.Rows("SELECT * FROM STKFIS", "SIRKET02").Rows.Cast(Of DataRow).Single()
         Assert.Equal(40.0, header("STKFISTOPBTUT"))
         Assert.Equal(0, header("STKFISMUHREFNO"))
+        Assert.Equal(6, header("STKFISKAYNAK"))
     End Sub
 
     <Fact>
