@@ -43,7 +43,7 @@ Public Class ImportTests
         Assert.Equal(12.5, header("STKFISTOPBTUT"))
         Assert.Equal(140.25, header("STKFISTOPNTUT"))
         Assert.Equal(#2024-03-05#, header("STKFISTAR"))
-        Import(New DaldefenIImport.Fis, "Stok", cmd, ("STKFISREFNO", 0))
+        Import(New DaldefenIImport.Fis, "Stok", cmd, ("STKFISREFNO", 0), ("STKFISDOVTAR", Nothing), ("STKFISTRNTAR", Nothing))
         Assert.Equal(1, Db.Scalar("SELECT COUNT(*) FROM STKFIS WHERE STKFISREFNO=8"))
         Assert.Equal(9, Db.Scalar("SELECT HARREFDEGER FROM HARREFNO WHERE HARREFMODUL=1"))
     End Sub
@@ -57,6 +57,9 @@ Public Class ImportTests
         Assert.Equal("C1", header("CARFISCARKOD"))
         Assert.Equal(100.25, header("CARFISBORCTOP"))
         Assert.Equal(#2024-01-02#, header("CARFISHAZTAR"))
+        Import(New DaldefenIImport.Fis, "Cari", Db.Command(), ("CARFISREFNO", 5), ("CARFISDOVTAR", Nothing), ("CARFISHAZTAR", Nothing),
+               ("CARFISKONTTAR", Nothing), ("CARFISONAYTAR", Nothing), ("CARFISTRNTAR", Nothing))
+        Assert.Equal(New Date(1900, 1, 1), Row("SELECT * FROM CARFIS WHERE CARFISREFNO=5")("CARFISONAYTAR"))
     End Sub
 
     <Fact>
@@ -78,12 +81,14 @@ Public Class ImportTests
     <Fact>
     Public Sub FisKasaWritesTheHeader()
         Db.Clear("SIRKET01", "KASAFIS", "HARREFNO")
-        Import(New DaldefenIImport.Fis, "Kasa", Db.Command(), ("RefNo", 0), ("KasKod", "K1"), ("GcFlag", IEnum.EtaGcFlag.Alis), ("BorcTop", 300D), ("HazTar", Nothing))
+        Import(New DaldefenIImport.Fis, "Kasa", Db.Command(), ("RefNo", 0), ("KasKod", "K1"), ("GcFlag", IEnum.EtaGcFlag.Alis), ("BorcTop", 300D), ("HazTar", Nothing),
+               ("HazNot", Nothing), ("KontNot", Nothing), ("OnayNot", Nothing))
         Dim header = Row("SELECT * FROM KASAFIS")
         Assert.Equal(1, header("KASFISREFNO"))
         Assert.Equal("K1", header("KASFISKASKOD"))
         Assert.Equal(300.0, header("KASFISBORCTOP"))
         Assert.Equal(New Date(1900, 1, 1), header("KASFISHAZTAR"))
+        Assert.Equal("", header("KASFISHAZNOT"))
         Assert.Equal(2, Db.Scalar("SELECT HARREFDEGER FROM HARREFNO WHERE HARREFMODUL=38"))
     End Sub
 
@@ -110,7 +115,8 @@ Public Class ImportTests
     <Fact>
     Public Sub HareketCariWritesTheLine()
         Db.Clear("SIRKET01", "CARHAR")
-        Import(New DaldefenIImport.Hareket, "Cari", Db.Command(), ("CARHARREFNO", 7), ("CARHARCARKOD", "C1"), ("CARHARTUTAR", 40D), ("CARHARKALAN", 40D), ("CARHARGCFLAG", IEnum.EtaGcFlag.Satis))
+        Import(New DaldefenIImport.Hareket, "Cari", Db.Command(), ("CARHARREFNO", 7), ("CARHARCARKOD", "C1"), ("CARHARTUTAR", 40D), ("CARHARKALAN", 40D), ("CARHARGCFLAG", IEnum.EtaGcFlag.Satis),
+               ("CARHARVADETAR", Nothing), ("CARHARVALORTAR", Nothing))
         Dim line = Row("SELECT * FROM CARHAR")
         Assert.Equal("C1", line("CARHARCARKOD"))
         Assert.Equal(40.0, line("CARHARKALAN"))
@@ -121,7 +127,7 @@ Public Class ImportTests
     Public Sub HareketFaturaWritesTheLine()
         Db.Clear("SIRKET01", "FATHAR")
         Import(New DaldefenIImport.Hareket, "Fatura", Db.Command(), ("FATHARREFNO", 12), ("FATHARSIRANO", 2), ("FATHARKODTIP", 1), ("FATHARSTKKOD", "S1"),
-               ("FATHARMIKTAR", 3D), ("FATHARFIYAT", 10.5D), ("FATHARKDVYUZ", 20D))
+               ("FATHARMIKTAR", 3D), ("FATHARFIYAT", 10.5D), ("FATHARKDVYUZ", 20D), ("FATHARVADETAR", Nothing))
         Dim line = Row("SELECT * FROM FATHAR")
         Assert.Equal(2, line("FATHARSIRANO"))
         Assert.Equal("S1", line("FATHARSTKKOD"))

@@ -102,7 +102,8 @@ Public Class Fis
             ' still on the shared command, which GetEtaRefNo and SetEtaRefNo receive as well.
             kmt.Parameters.Clear()
             ' Dates are sent as eight digits (year, month, day) with no separators; for a date
-            ' column, SQL Server reads this form the same way under any language setting. Decimals
+            ' column, SQL Server reads this form the same way under any language setting. An unset
+            ' currency or transfer date (Year 1) is sent empty. Decimals
             ' are written with the current culture and any comma is turned into a point, so 12,5
             ' is sent as 12.5. CStr on an enum gives its numeric value, so flags and modules are
             ' stored as numbers; calling ToString would store the member name instead.
@@ -117,11 +118,11 @@ Public Class Fis
                             Parametreler(kmt, STKFISCARKOD, CStr(STKFISREFNO2), STKFISANADEPO, STKFISKARDEPO) & "," & vbNewLine & _
                             Parametreler(kmt, STKFISOZKOD1, STKFISOZKOD2, STKFISOZKOD3, STKFISACIKLAMA1, STKFISACIKLAMA2, STKFISACIKLAMA3) & "," & vbNewLine & _
                             Parametreler(kmt, STKFISEVRAKNO1, STKFISEVRAKNO2, STKFISEVRAKNO3) & "," & vbNewLine & _
-                            Parametreler(kmt, STKFISDOVTAR.ToString("yyyyMMdd"), STKFISPARTIKOD, STKFISMASMER, BrutToplam.ToString.Replace(",", ".")) & "," & vbNewLine & _
+                            Parametreler(kmt, If(STKFISDOVTAR.Year = 1, "", STKFISDOVTAR.ToString("yyyyMMdd")), STKFISPARTIKOD, STKFISMASMER, BrutToplam.ToString.Replace(",", ".")) & "," & vbNewLine & _
                             Parametreler(kmt, ToplamIskonto.ToString.Replace(",", "."), NetTutar.ToString.Replace(",", "."), ToplamKdv.ToString.Replace(",", "."), KdvMatrahi.ToString.Replace(",", ".")) & "," & vbNewLine & _
                             Parametreler(kmt, CStr(STKFISSEVNO), STKFISISYKOD, CStr(STKFISOTVFLAG), OtvTutari.ToString.Replace(",", "."), OtvliFisToplami.ToString.Replace(",", ".")) & "," & vbNewLine & _
                             Parametreler(kmt, STKFISDOVKOD, STKFISDOVTUR, DovizKuru.ToString.Replace(",", "."), STKFISDOVTOP.ToString.Replace(",", ".")) & "," & vbNewLine & _
-                            Parametreler(kmt, STKFISTRNTAR.ToString("yyyyMMdd"), CStr(STKFISTRNREFNO), CStr(STKFISTRNTIPI)) & ")"
+                            Parametreler(kmt, If(STKFISTRNTAR.Year = 1, "", STKFISTRNTAR.ToString("yyyyMMdd")), CStr(STKFISTRNREFNO), CStr(STKFISTRNTIPI)) & ")"
             kmt.ExecuteNonQuery()
             ' When ExecuteNonQuery throws, this Clear is skipped and the parameters remain on the
             ' command. The next call on it still starts clean, because each method clears
@@ -193,7 +194,7 @@ Public Class Fis
                 SetEtaRefNo(Moduller.Cari, Kmt, Sirket, CARFISREFNO + 1)
             End If
             Kmt.Parameters.Clear()
-            ' Dates here are formatted as they arrive, with no Year 1 check.
+            ' Unset dates (Year 1) are stored empty, except CARFISTAR, which is always formatted.
             Kmt.CommandText = "INSERT INTO " & VeriTabani(Sirket) & "..CARFIS(CARFISTAR,CARFISREFNO,CARFISTIPI,CARFISKAYONC,CARFISOZELFIS," & vbNewLine & _
                                 "CARFISKAYNAK,CARFISKARREFNO,CARFISMUHREFNO,CARFISCARKOD,CARFISCARUNVAN,CARFISCARKARSIKOD,CARFISCARKARSIUNVAN,CARFISOZKOD1," & vbNewLine & _
                                 "CARFISOZKOD2,CARFISOZKOD3,CARFISACIKLAMA1,CARFISACIKLAMA2,CARFISACIKLAMA3,CARFISEVRAKNO1,CARFISEVRAKNO2,CARFISEVRAKNO3," & vbNewLine & _
@@ -204,13 +205,13 @@ Public Class Fis
                                 Parametreler(Kmt, CStr(CARFISOZELFIS), CStr(CARFISKAYNAK), CStr(CARFISKARREFNO), CStr(CARFISMUHREFNO), CARFISCARKOD) & "," & vbNewLine & _
                                 Parametreler(Kmt, CARFISCARUNVAN, CARFISCARKARSIKOD, CARFISCARKARSIUNVAN, CARFISOZKOD1, CARFISOZKOD2) & "," & vbNewLine & _
                                 Parametreler(Kmt, CARFISOZKOD3, CARFISACIKLAMA1, CARFISACIKLAMA2, CARFISACIKLAMA3, CARFISEVRAKNO1) & "," & vbNewLine & _
-                                Parametreler(Kmt, CARFISEVRAKNO2, CARFISEVRAKNO3, CARFISDOVTAR.ToString("yyyyMMdd"), CARFISBORCTOP.ToString.Replace(",", ".")) & "," & vbNewLine & _
+                                Parametreler(Kmt, CARFISEVRAKNO2, CARFISEVRAKNO3, If(CARFISDOVTAR.Year = 1, "", CARFISDOVTAR.ToString("yyyyMMdd")), CARFISBORCTOP.ToString.Replace(",", ".")) & "," & vbNewLine & _
                                 Parametreler(Kmt, CARFISALACAKTOP.ToString.Replace(",", "."), CARFISDOVBORCTOP.ToString.Replace(",", ".")) & "," & vbNewLine & _
-                                Parametreler(Kmt, CARFISDOVALACAKTOP.ToString.Replace(",", "."), CARFISHAZKOD, CARFISHAZTAR.ToString("yyyyMMdd")) & "," & vbNewLine & _
-                                Parametreler(Kmt, CARFISHAZNOT, CARFISKONTKOD, CARFISKONTTAR.ToString("yyyyMMdd"), CARFISKONTNOT) & "," & vbNewLine & _
-                                Parametreler(Kmt, CARFISONAYKOD, CARFISONAYTAR.ToString("yyyyMMdd"), CARFISONAYNOT, CARFISMASMER) & "," & vbNewLine & _
+                                Parametreler(Kmt, CARFISDOVALACAKTOP.ToString.Replace(",", "."), CARFISHAZKOD, If(CARFISHAZTAR.Year = 1, "", CARFISHAZTAR.ToString("yyyyMMdd"))) & "," & vbNewLine & _
+                                Parametreler(Kmt, CARFISHAZNOT, CARFISKONTKOD, If(CARFISKONTTAR.Year = 1, "", CARFISKONTTAR.ToString("yyyyMMdd")), CARFISKONTNOT) & "," & vbNewLine & _
+                                Parametreler(Kmt, CARFISONAYKOD, If(CARFISONAYTAR.Year = 1, "", CARFISONAYTAR.ToString("yyyyMMdd")), CARFISONAYNOT, CARFISMASMER) & "," & vbNewLine & _
                                 Parametreler(Kmt, CStr(CARFISTOPREFNO), CStr(CARFISSEVNO), CARFISISYKOD, CARFISDOVKOD, CARFISDOVTUR) & "," & vbNewLine & _
-                                Parametreler(Kmt, CARFISDOVKUR.ToString.Replace(",", "."), CARFISKARTDOVTOP.ToString.Replace(",", "."), CARFISTRNTAR.ToString("yyyyMMdd")) & "," & vbNewLine & _
+                                Parametreler(Kmt, CARFISDOVKUR.ToString.Replace(",", "."), CARFISKARTDOVTOP.ToString.Replace(",", "."), If(CARFISTRNTAR.Year = 1, "", CARFISTRNTAR.ToString("yyyyMMdd"))) & "," & vbNewLine & _
                                 Parametreler(Kmt, CStr(CARFISTRNREFNO), CStr(CARFISTRNTIPI)) & ")"
             Kmt.ExecuteNonQuery()
             Kmt.Parameters.Clear()
@@ -404,9 +405,9 @@ Public Class Fis
                             "/*3-*/" & Parametreler(Kmt, OzKod1, OzKod2, OzKod3, Aciklama1, Aciklama2, Aciklama3) & "," & vbNewLine & _
                             "/*4-*/" & Parametreler(Kmt, EvrakNo1, EvrakNo2, EvrakNo3, BorcTop.ToString.Replace(",", "."), AlacakTop.ToString.Replace(",", ".")) & "," & vbNewLine & _
                             "/*5-*/" & Parametreler(Kmt, DovAlacak.ToString.Replace(",", "."), DovBorc.ToString.Replace(",", "."), If(DovTar.Year = 1, "", DovTar.ToString("yyyyMMdd"))) & "," & vbNewLine & _
-                            "/*6-*/" & Parametreler(Kmt, HazKod, If(HazTar.Year = 1, "", HazTar.ToString("yyyyMMdd")), HazNot.ToString) & "," & vbNewLine & _
-                            "/*7-*/" & Parametreler(Kmt, KontKod, If(KontTar.Year = 1, "", KontTar.ToString("yyyyMMdd")), KontNot.ToString) & "," & vbNewLine & _
-                            "/*8-*/" & Parametreler(Kmt, OnayKod, If(OnayTar.Year = 1, "", OnayTar.ToString("yyyyMMdd")), OnayNot.ToString) & "," & vbNewLine & _
+                            "/*6-*/" & Parametreler(Kmt, HazKod, If(HazTar.Year = 1, "", HazTar.ToString("yyyyMMdd")), HazNot) & "," & vbNewLine & _
+                            "/*7-*/" & Parametreler(Kmt, KontKod, If(KontTar.Year = 1, "", KontTar.ToString("yyyyMMdd")), KontNot) & "," & vbNewLine & _
+                            "/*8-*/" & Parametreler(Kmt, OnayKod, If(OnayTar.Year = 1, "", OnayTar.ToString("yyyyMMdd")), OnayNot) & "," & vbNewLine & _
                             "/*9-*/" & Parametreler(Kmt, MasMer, CStr(TopCarRefNo), CStr(TopKasRefNo), CStr(SevNo), Isyeri) & "," & vbNewLine & _
                             "/*10-*/" & Parametreler(Kmt, DovKod, DovTur, DovKur.ToString.Replace(",", ".")) & ")"
             Kmt.ExecuteNonQuery()
@@ -475,7 +476,7 @@ Public Class Fis
             ' No counter call comes before this, so this Clear alone resets parameter numbering to
             ' @p0.
             Kmt.Parameters.Clear()
-            ' Forty-seven values are matched to the 47 columns purely by position, so a change to
+            ' Forty-eight values are matched to the 48 columns purely by position, so a change to
             ' one list must be made at the same place in the other. Unset dates (Year 1) are
             ' stored empty, except BANFISTAR, which is always formatted.
             Kmt.CommandText = "INSERT INTO " & VeriTabani(Sirket) & "..BANKAFIS(BANFISTAR,BANFISREFNO,BANFISTIPI," & vbNewLine & _
@@ -489,7 +490,7 @@ Public Class Fis
                 "BANFISKONTKOD,BANFISKONTTAR,BANFISKONTNOT," & vbNewLine & _
                 "BANFISONAYKOD,BANFISONAYTAR,BANFISONAYNOT," & vbNewLine & _
                 "BANFISMASMER,BANFISTOPCARREFNO,BANFISTOPKASREFNO,BANFISSEVNO," & vbNewLine & _
-                "BANFISISYKOD,BANFISDOVKOD,BANFISDOVTUR,BANFISDOVKUR,BANFISTRNTAR,BANFISTRNREFNO,BANFISTRNTIPI)" & vbNewLine & _
+                "BANFISISYKOD,BANFISDOVKOD,BANFISDOVTUR,BANFISDOVKUR,BANFISKARTDOVTOP,BANFISTRNTAR,BANFISTRNREFNO,BANFISTRNTIPI)" & vbNewLine & _
                 "VALUES(" & Parametreler(Kmt, BANFISTAR.ToString("yyyyMMdd"), CStr(BANFISREFNO), CStr(BANFISTIPI)) & "," & vbNewLine & _
                 Parametreler(Kmt, CStr(BANFISKAYONC), CStr(BANFISOZELFIS), CStr(BANFISKAYNAK), CStr(BANFISGCFLAG)) & "," & vbNewLine & _
                 Parametreler(Kmt, CStr(BANFISKARREFNO), CStr(BANFISMUHREFNO), BANFISHESKOD, BANFISHESADI) & "," & vbNewLine & _
@@ -503,7 +504,7 @@ Public Class Fis
                 Parametreler(Kmt, BANFISKONTKOD, If(BANFISKONTTAR.Year = 1, "", BANFISKONTTAR.ToString("yyyyMMdd")), BANFISKONTNOT) & "," & vbNewLine & _
                 Parametreler(Kmt, BANFISONAYKOD, If(BANFISONAYTAR.Year = 1, "", BANFISONAYTAR.ToString("yyyyMMdd")), BANFISONAYNOT) & "," & vbNewLine & _
                 Parametreler(Kmt, BANFISMASMER, CStr(BANFISTOPCARREFNO), CStr(BANFISTOPKASREFNO), CStr(BANFISSEVNO), BANFISISYKOD) & "," & vbNewLine & _
-                Parametreler(Kmt, BANFISDOVKOD, BANFISDOVTUR, BANFISDOVKUR.ToString.Replace(",", ".")) & "," & vbNewLine & _
+                Parametreler(Kmt, BANFISDOVKOD, BANFISDOVTUR, BANFISDOVKUR.ToString.Replace(",", "."), BANFISKARTDOVTOP.ToString.Replace(",", ".")) & "," & vbNewLine & _
                 Parametreler(Kmt, If(BANFISTRNTAR.Year = 1, "", BANFISTRNTAR.ToString("yyyyMMdd")), CStr(BANFISTRNREFNO), CStr(BANFISTRNTIPI)) & ")"
             Kmt.ExecuteNonQuery()
             Kmt.Parameters.Clear()

@@ -162,7 +162,7 @@ Public Class Hareket
                                "'" & Tirnak(CARHARCARKARSIUNVAN) & "','" & CARHARSIRANO & "','" & CARHARISTIPNO & "','" & Tirnak(CARHARISTIPKOD) & "'," & vbNewLine &
                                "'" & Tirnak(CARHAREVRAKNO) & "','" & Tirnak(CARHARACIKLAMA) & "','" & CARHARGCFLAG & "','" & CARHARTUTAR.ToString.Replace(",", ".") & "'," & vbNewLine &
                                "'" & Tirnak(CARHARDOVKOD) & "','" & Tirnak(CARHARDOVTUR) & "','" & CARHARDOVTUTAR.ToString.Replace(",", ".") & "'," & vbNewLine &
-                               "'" & CARHARVADETAR.ToString("yyyyMMdd") & "','" & CARHARVALORTAR.ToString("yyyyMMdd") & "','" & Tirnak(CARHAROZKOD) & "'," & vbNewLine &
+                               "'" & If(CARHARVADETAR.Year = 1, "", CARHARVADETAR.ToString("yyyyMMdd")) & "','" & If(CARHARVALORTAR.Year = 1, "", CARHARVALORTAR.ToString("yyyyMMdd")) & "','" & Tirnak(CARHAROZKOD) & "'," & vbNewLine &
                                "'" & CARHARCSKENDI & "','" & CARHARODENDI & "','" & Tirnak(CARHARACIKLAMA1) & "','" & Tirnak(CARHARACIKLAMA2) & "','" & Tirnak(CARHARACIKLAMA3) & "'," & vbNewLine &
                                "'" & Tirnak(CARHARMUHKOD) & "','" & Tirnak(CARHARMASMER) & "','" & CARHARIADEFLAG & "','" & CARHARKDVTUTAR.ToString.Replace(",", ".") & "'," & vbNewLine &
                                "'" & CARHARTOPREFNO & "','" & CARHARDOVKUR.ToString.Replace(",", ".") & "','" & CARHARODENEN.ToString.Replace(",", ".") & "'," & vbNewLine &
@@ -230,7 +230,7 @@ Public Class Hareket
                               "'" & FATHARISKYTUT5.ToString.Replace(",", ".") & "','" & FATHARISKGTUT1.ToString.Replace(",", ".") & "','" & FATHARISKGTUT2.ToString.Replace(",", ".") & "'," & vbNewLine &
                               "'" & FATHARISKGTUT3.ToString.Replace(",", ".") & "','" & FATHARISKGTUT4.ToString.Replace(",", ".") & "','" & FATHARISKGTUT5.ToString.Replace(",", ".") & "'," & vbNewLine &
                               "'" & FATHARDIGERIND.ToString.Replace(",", ".") & "','" & FATHARTOPLAMIND.ToString.Replace(",", ".") & "','" & FATHARKDVMATRAH.ToString.Replace(",", ".") & "'," & vbNewLine &
-                              "'" & FATHARKDVTUTAR.ToString.Replace(",", ".") & "','" & FATHARTOPLAMTUT.ToString.Replace(",", ".") & "','" & FATHARVADETAR.ToString("yyyyMMdd") & "'," & vbNewLine &
+                              "'" & FATHARKDVTUTAR.ToString.Replace(",", ".") & "','" & FATHARTOPLAMTUT.ToString.Replace(",", ".") & "','" & If(FATHARVADETAR.Year = 1, "", FATHARVADETAR.ToString("yyyyMMdd")) & "'," & vbNewLine &
                               "'" & Tirnak(FATHARACIKLAMA1) & "','" & Tirnak(FATHARACIKLAMA2) & "','" & Tirnak(FATHARACIKLAMA3) & "','" & Tirnak(FATHARPARTINO) & "','" & Tirnak(FATHARMASMER) & "','" & Tirnak(FATHARSERINO1) & "'," & vbNewLine &
                               "'" & Tirnak(FATHARSERINO2) & "','" & FATHARRB1 & "','" & FATHARRB2 & "','" & FATHARRB3 & "','" & FATHARRB4 & "','" & FATHARRB5 & "','" & Tirnak(FATHARSATKOD) & "'," & vbNewLine &
                               "'" & Tirnak(FATHARODEMEKOD) & "','" & Tirnak(FATHARTOPLAMMAS.ToString.Replace(",", ".")) & "','" & FATHARNETTUTAR.ToString.Replace(",", ".") & "','" & FATHARNETFIYAT.ToString.Replace(",", ".") & "'," & vbNewLine &
