@@ -46,7 +46,7 @@ Module Program
         AddHandler invoice.Click, Sub()
                                       Dim refs = orders.Text.Split(","c).Select(Function(r) CInt(r.Trim())).ToList()
                                       Dim dialog As New DaldefenFrmFaturalasma(refs, Connection, DaldefenFrmFaturalasma.FatModul.Siparis, Company, 0)
-                                      If Not dialog.IsDisposed Then dialog.ShowDialog(form)
+                                      dialog.ShowDialog(form)
                                   End Sub
         panel.Controls.Add(New Label With {.Text = "Sipariş ref no", .AutoSize = True})
         panel.Controls.Add(orders)

@@ -42,6 +42,10 @@ Public Class DaldefenFrmFaturalasma
     ''' references 12, 15 and 20 give "12,15,20".
     ''' </summary>
     Private InRef As String = ""
+    ''' <summary>
+    ''' Set when Info refuses the selection; the form then closes as soon as it is shown.
+    ''' </summary>
+    Private Kapat As Boolean
 
     Sub New(_references As List(Of Integer), Connection As SqlConnection, mdl As FatModul, _Sirket As String, _DefaultFisTip As Integer)
 
@@ -61,7 +65,7 @@ Public Class DaldefenFrmFaturalasma
 
     ''' <summary>
     ''' Loads the selected headers, checks that they can be invoiced together and fills the form
-    ''' defaults. Any failure shows a message and closes the form.
+    ''' defaults. Any failure shows a message, and the form closes once it is shown.
     ''' </summary>
     Sub Info(mdl As FatModul)
         Try
@@ -129,7 +133,7 @@ Public Class DaldefenFrmFaturalasma
             da.Fill(FisTable)
             ' Only headers whose flag field is 1 and whose invoice reference is 0 are loaded, so
             ' records that are already invoiced drop out. If none remain, the form closes.
-            If FisTable.Rows.Count = 0 Then Msg.Mesaj("Faturalaşacak Kayıt Bulunamadı ...", True) : Me.Close() : Exit Sub
+            If FisTable.Rows.Count = 0 Then Msg.Mesaj("Faturalaşacak Kayıt Bulunamadı ...", True) : Kapat = True : Exit Sub
             ' The first row sets the customer and the in/out direction that every other row must
             ' match. A single mismatch aborts the whole form rather than skipping that row.
             Dim Carb As String = FisTable(0)(CarField)
@@ -137,10 +141,10 @@ Public Class DaldefenFrmFaturalasma
             Dim Toplam As Decimal
             For i = 0 To FisTable.Rows.Count - 1
                 If Carb.Trim <> FisTable(i)(CarField).ToString.Trim Then
-                    Msg.Mesaj("Carileri Farklı Fiş Seçimi Yapılmış ...", True) : Me.Close() : Exit Sub
+                    Msg.Mesaj("Carileri Farklı Fiş Seçimi Yapılmış ...", True) : Kapat = True : Exit Sub
                 End If
                 If Tip <> FisTable(i)(EFlagField).ToString.Trim Then
-                    Msg.Mesaj("Alış / Satış Fişleri Toplu Faturalama Yapılamaz ...", True) : Me.Close() : Exit Sub
+                    Msg.Mesaj("Alış / Satış Fişleri Toplu Faturalama Yapılamaz ...", True) : Kapat = True : Exit Sub
                 End If
                 Toplam += CDec(FisTable(i)(TopDetay))
             Next
@@ -208,7 +212,7 @@ Public Class DaldefenFrmFaturalasma
 
             Else
                 dr.Close()
-                Msg.Mesaj(Carb & " Nolu Cari Kart Bulunamadı ...", True) : Me.Close() : Exit Sub
+                Msg.Mesaj(Carb & " Nolu Cari Kart Bulunamadı ...", True) : Kapat = True : Exit Sub
             End If
             ' The lookups get their data sources after EditValue is set. The preset ids show their
             ' names once the sources are bound.
@@ -220,7 +224,7 @@ Public Class DaldefenFrmFaturalasma
             txtGonderimSekli.Properties.DisplayMember = "name"
         Catch ex As Exception
             Msg.Hata(ex)
-            Me.Close()
+            Kapat = True
         End Try
     End Sub
 
@@ -288,8 +292,10 @@ Public Class DaldefenFrmFaturalasma
                 Dim FaturaModels As New List(Of FaturaModel)
                 Dim FaturaHarcets As New List(Of FaturaHareket)
                 Dim FaturaResult As New List(Of FaturaResult)
-                ' HarTable collects lines from every reference. Lines are grouped per order, so
-                ' the same product in two orders stays as two invoice lines.
+                ' HarTable collects lines from every reference, emptied first so that a save
+                ' after a failed one does not repeat them. Lines are grouped per order, so the
+                ' same product in two orders stays as two invoice lines.
+                HarTable.Rows.Clear()
                 For Each i In References
                     da.SelectCommand = cmd
                     Select Case Modul
@@ -661,6 +667,7 @@ WHERE SIPFISREFNO='" & i & "'"
                 Msg.Hata(ex)
             End Try
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -683,7 +690,15 @@ WHERE SIPFISREFNO='" & i & "'"
     End Sub
 
     Private Sub DaldefenFrmFaturalasma_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If Kapat Then Close()
+    End Sub
 
+    ''' <summary>
+    ''' The connection that Info and the save opened is released with the form; a save shown
+    ''' again opens it anew.
+    ''' </summary>
+    Private Sub DaldefenFrmFaturalasma_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Baglan.Close()
     End Sub
 
 

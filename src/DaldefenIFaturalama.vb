@@ -11,11 +11,12 @@ Public Class DaldefenIFaturalama
     ''' shows a message for that order and returns False.
     ''' </summary>
     Public Shared Function SiparisFaturalama(ByVal SiparisRefNo As List(Of Integer), ByVal Baglanti As SqlConnection) As Boolean
+        Dim Baglanti_ As SqlConnection = Nothing
         Try
             Dim Msg As New DaldefenIMesaj()
             ' Opens its own connection from the caller's connection string, so the caller's
-            ' connection state is left untouched.
-            Dim Baglanti_ As New SqlConnection(Baglanti.ConnectionString)
+            ' connection state is left untouched. It is closed on every way out.
+            Baglanti_ = New SqlConnection(Baglanti.ConnectionString)
             If Baglanti_.State = ConnectionState.Open Then
                 Baglanti_.Close()
             End If
@@ -80,6 +81,8 @@ Public Class DaldefenIFaturalama
 
         Catch ex As Exception
             Throw
+        Finally
+            If Baglanti_ IsNot Nothing Then Baglanti_.Dispose()
         End Try
     End Function
 

@@ -42,7 +42,7 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
 
     Private Shared Function Open(references As Integer(), modul As DaldefenFrmFaturalasma.FatModul, Optional database As String = Sirket) As DaldefenFrmFaturalasma
         Dim dialog As New DaldefenFrmFaturalasma(references.ToList(), New SqlConnection(Db.ConnectionString(database)), modul, database, 0)
-        If Not dialog.IsDisposed Then dialog.Show()
+        dialog.Show()
         Application.DoEvents()
         Return dialog
     End Function
@@ -57,8 +57,15 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
         Ui.Run(Sub()
                    Dim dialog = Open({101, 102}, DaldefenFrmFaturalasma.FatModul.Siparis)
                    Assert.Equal("Müşteri A.Ş.", Find.Control(Of TextEdit)(dialog, "txtCarUnvan").Text)
-                   Assert.Equal("3", Find.Control(Of ButtonEdit)(dialog, "txtFatFisTip").Text)
+                   Dim slipType = Find.Control(Of ButtonEdit)(dialog, "txtFatFisTip")
+                   Assert.Equal("3", slipType.Text)
                    Assert.Equal("EFatura", Find.Control(Of LookUpEdit)(dialog, "txtBelgeTipi").Text)
+                   ' A save that fails on a mistyped slip type, then the corrected one.
+                   slipType.Text = "x"
+                   Ui.Click("OK")
+                   Ui.Click("OK")
+                   Save(dialog)
+                   slipType.Text = "3"
                    Ui.Click("OK")
                    Ui.Click("OK")
                    Save(dialog)
@@ -125,9 +132,10 @@ INSERT INTO IRSHAR(IRSHARREFNO,IRSHARSIRANO,IRSHARKODTIP,IRSHARSTKKOD,IRSHARMIKT
                    For Each refused In {({999}, "Faturalaşacak Kayıt Bulunamadı ..."), ({101, 103}, "Carileri Farklı Fiş Seçimi Yapılmış ..."),
                                         ({101, 104}, "Alış / Satış Fişleri Toplu Faturalama Yapılamaz ..."), ({105}, "C9 Nolu Cari Kart Bulunamadı ...")}
                        Ui.Click("OK")
-                       Dim dialog = Open(refused.Item1, DaldefenFrmFaturalasma.FatModul.Siparis)
+                       Using dialog As New DaldefenFrmFaturalasma(refused.Item1.ToList(), New SqlConnection(Db.ConnectionString(Sirket)), DaldefenFrmFaturalasma.FatModul.Siparis, Sirket, 0)
+                           Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
+                       End Using
                        Assert.Equal(refused.Item2, Ui.Boxes.Last().Text)
-                       Assert.True(dialog.IsDisposed)
                    Next
 
                    Dim noType = Open({101}, DaldefenFrmFaturalasma.FatModul.Siparis)
@@ -231,5 +239,13 @@ INSERT INTO SIPFIS(SIPFISREFNO,SIPFISAKFLAG,SIPFISFATREFNO,SIPFISIRSREFNO) VALUE
                        Next
                    End Using
                End Sub)
+        ' Each call gives its own connection back, so a pool of one serves every call.
+        Db.Exec("INSERT INTO SIPFIS(SIPFISREFNO,SIPFISAKFLAG,SIPFISFATREFNO,SIPFISIRSREFNO) VALUES (5,2,NULL,0)")
+        Dim pooled As New SqlConnectionStringBuilder(Db.ConnectionString()) With {.Pooling = True, .MaxPoolSize = 1, .ConnectTimeout = 3}
+        Using connection As New SqlConnection(pooled.ConnectionString)
+            Assert.True(DaldefenIFaturalama.SiparisFaturalama(New List(Of Integer) From {1}, connection))
+            Assert.ThrowsAny(Of InvalidCastException)(Function() DaldefenIFaturalama.SiparisFaturalama(New List(Of Integer) From {5}, connection))
+            Assert.True(DaldefenIFaturalama.SiparisFaturalama(New List(Of Integer) From {1}, connection))
+        End Using
     End Sub
 End Class
