@@ -4,6 +4,7 @@ Imports System.Data.SqlClient
 
 Public Class DaldefenFrmIsyeriList
     Dim btn As Object = New Object
+    Dim Msg As New DaldefenIMesaj
     ''' <summary>
     ''' The selected code is written only if fbtn is a ButtonEdit.
     ''' </summary>
@@ -39,6 +40,7 @@ Public Class DaldefenFrmIsyeriList
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
         Try
             ' This is in its own Try so the saved layout is restored even if loading fails.

@@ -92,7 +92,7 @@ Partial Class DaldefenFrmIl
         Me.GridColumn1.Caption = "İl Adı"
         Me.GridColumn1.FieldName = "BOLGEADI"
         Me.GridColumn1.Name = "GridColumn1"
-        Me.GridColumn1.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "VERDARKODU", "{0:n0} Adet")})
+        Me.GridColumn1.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "BOLGEADI", "{0:n0} Adet")})
         Me.GridColumn1.Visible = True
         Me.GridColumn1.VisibleIndex = 0
         Me.GridColumn1.Width = 195

@@ -2,11 +2,12 @@ Imports DevExpress.XtraEditors
 
 Public Class DaldefenFrmIl
     ''' <summary>
-    ''' The caller must set kod before the form loads. Nothing makes Trim throw, and the swallowed
-    ''' exception leaves the grid empty.
+    ''' The caller must set kod before the form loads. Nothing makes Trim throw; the error is shown
+    ''' and the grid stays empty.
     ''' </summary>
     Public kod As String
     Dim btn As Object
+    Dim Msg As New DaldefenIMesaj
     Sub New(ByVal fbtn As Object)
         InitializeComponent()
         btn = fbtn
@@ -22,7 +23,7 @@ Public Class DaldefenFrmIl
 WHERE BOLGEFLAG=2 and BOLGEULKE LIKE '" & kod.Replace("'", "''") & "'")
             Grid.Oku(Me.Name, GridView1)
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 

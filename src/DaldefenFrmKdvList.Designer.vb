@@ -67,7 +67,7 @@ Partial Class DaldefenFrmKdvList
         Me.GridColumn1.Caption = "Kdv No"
         Me.GridColumn1.FieldName = "KDVKISNO"
         Me.GridColumn1.Name = "GridColumn1"
-        Me.GridColumn1.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "DEPKOD", "{0:n0} Adet")})
+        Me.GridColumn1.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Count, "KDVKISNO", "{0:n0} Adet")})
         Me.GridColumn1.Visible = True
         Me.GridColumn1.VisibleIndex = 0
         Me.GridColumn1.Width = 138

@@ -2,6 +2,7 @@ Public Class DaldefenFrmKdvList
     Dim btn
     Dim oran As Boolean = False
     Dim Grid As New DaldefenIGeneral.GridIslemleri
+    Dim Msg As New DaldefenIMesaj
     Public Sub New(ByVal fbtn As Object, ByVal OranMi As Boolean)
         ' Bu çağrı Windows Form Tasarımcısı için gereklidir.
         InitializeComponent()
@@ -16,7 +17,7 @@ Public Class DaldefenFrmKdvList
             ' in MasterName.
             Grid.Doldur(GridControl1, "select KDVKISNO,KDVKISACIKLAMA,KDVKISORAN  from " & DaldefenIGeneral.MasterName & "..KDVKISIM  WITH(NOLOCK) order BY KDVKISNO")
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -5,6 +5,7 @@ Public Class DaldefenFrmMasMerList
 
     Dim btn
     Dim Grid As New GridIslemleri
+    Dim Msg As New DaldefenIMesaj
     Sub New(ByVal fbtn)
         InitializeComponent()
         btn = fbtn
@@ -30,9 +31,10 @@ Public Class DaldefenFrmMasMerList
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
         ' This has its own Try so a failed layout restore leaves the loaded rows in place. A
-        ' failed query above leaves the grid empty with no message.
+        ' failed query above shows its error and leaves the grid empty.
         Try
             Grid.Oku(Me.Name, GridView1)
         Catch ex As Exception

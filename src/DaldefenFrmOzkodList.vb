@@ -83,7 +83,7 @@ Public Class DaldefenFrmOzkodList
             End If
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -3,6 +3,7 @@ Imports DevExpress.XtraEditors
 Public Class DaldefenFrmPersonelList
     Dim btn As Object
     Dim Grid As New DaldefenIGeneral.GridIslemleri
+    Dim Msg As New DaldefenIMesaj
     Public Sub New(ByVal fbtn As Object)
 
         ' This call is required by the designer.
@@ -21,7 +22,7 @@ Public Class DaldefenFrmPersonelList
                         "PERSONEL.PERGOREV " & _
                         "From PERSONEL WITH (NOLOCK) order by PERKOD")
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
         Try
 

@@ -5,6 +5,7 @@ Public Class DaldefenFrmVerdaireList
     Dim btn As Object
     Private Export As New DaldefenIExport
     Private Grid As New DaldefenIGeneral.GridIslemleri
+    Private Msg As New DaldefenIMesaj
     Sub New(ByVal fbtn As Object)
         InitializeComponent()
         btn = fbtn
@@ -21,7 +22,7 @@ Public Class DaldefenFrmVerdaireList
         Try
             Grid.Doldur(GridControl1, "select * from " & DaldefenIGeneral.MasterName & "..VERDAR ORDER BY VERDARADI")
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
 
     End Sub

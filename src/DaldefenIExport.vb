@@ -23,7 +23,8 @@ Public Class DaldefenIExport
 
     ''' <summary>
     ''' If the dialog is cancelled, nothing is written. Any exception from the dialog, the export or
-    ''' opening the file is caught and not rethrown, so the caller returns normally either way.
+    ''' opening the file is shown to the user and not rethrown, so the caller returns normally
+    ''' either way.
     ''' </summary>
     Public Sub Excel(ByVal grid As Views.Grid.GridView, ByVal FileName As String)
         Try
@@ -39,6 +40,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -57,6 +59,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -75,6 +78,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -91,6 +95,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -110,6 +115,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -125,6 +131,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -143,6 +150,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -160,6 +168,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -178,6 +187,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -193,6 +203,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -208,6 +219,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -224,6 +236,7 @@ Public Class DaldefenIExport
                 End If
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 

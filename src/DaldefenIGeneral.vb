@@ -554,18 +554,21 @@ Public Class DaldefenIGeneral
                 grid.DataSource = Table
                 Baglan.Close()
             Catch ex As Exception
+                ' The connection is closed and the failure goes on to the form that asked.
                 If Baglan.State = ConnectionState.Open Then
                     Baglan.Close()
                 End If
+                Throw
             End Try
         End Sub
 
         Public Function Doldur(ByVal sorgu As String) As DataTable
+            Dim _Baglan As SqlConnection = Nothing
             Try
                 ' A new connection is opened from Baglan's string, so this overload never changes
                 ' the state of the shared Baglan. It keeps the default command timeout. On any
-                ' failure the function returns Nothing.
-                Dim _Baglan As New SqlConnection(Baglan.ConnectionString)
+                ' failure the connection is closed and the function returns Nothing.
+                _Baglan = New SqlConnection(Baglan.ConnectionString)
 
                 If _Baglan.State = ConnectionState.Open Then
                     _Baglan.Close()
@@ -581,6 +584,7 @@ Public Class DaldefenIGeneral
                 Return retTable
 
             Catch ex As Exception
+                If _Baglan IsNot Nothing Then _Baglan.Close()
             End Try
         End Function
 
