@@ -25,14 +25,12 @@ Public Class DaldefenICalculation
                     En /= 100
                     Boy /= 100
                 Case BirimCinsi.DesiMetre
-                    En /= CDec("10")
-                    Boy /= CDec("10")
+                    En /= 10
+                    Boy /= 10
                 Case BirimCinsi.Metre
-                    En = En
-                    Boy = Boy
                 Case BirimCinsi.MiliMetre
-                    En /= CDec("1000")
-                    Boy /= CDec("1000")
+                    En /= 1000
+                    Boy /= 1000
             End Select
             Dim Sonuc As Decimal = 0
             ' A DonusBirimi outside these four cases returns 0.
@@ -77,17 +75,14 @@ Public Class DaldefenICalculation
                     Boy /= 100
                     Yukseklik /= 100
                 Case BirimCinsi.DesiMetre
-                    En /= CDec("10")
-                    Boy /= CDec("10")
-                    Yukseklik /= CDec("10")
+                    En /= 10
+                    Boy /= 10
+                    Yukseklik /= 10
                 Case BirimCinsi.Metre
-                    En = En
-                    Boy = Boy
-                    Yukseklik = Yukseklik
                 Case BirimCinsi.MiliMetre
-                    En /= CDec("1000")
-                    Boy /= CDec("1000")
-                    Yukseklik /= CDec("1000")
+                    En /= 1000
+                    Boy /= 1000
+                    Yukseklik /= 1000
             End Select
             Dim Sonuc As Decimal = 0
             Select Case DonusBirimi
