@@ -128,32 +128,32 @@ Public Class DaldefenIGeneral
         Try
             Dim TabloAdi As String = ""
             Dim SiraNoAlani As String = ""
-            Dim FisTipNoAlanı As String = ""
+            Dim FisTipNoAlani As String = ""
             Select Case Modul
                 Case IEnum.Moduller.Stok
                     TabloAdi = "STKFISTIP"
                     SiraNoAlani = "STKFTEVRAKNO"
-                    FisTipNoAlanı = "STKFTNO"
+                    FisTipNoAlani = "STKFTNO"
                 Case IEnum.Moduller.Cari
                     TabloAdi = "CARFISTIP"
                     SiraNoAlani = "CARFTEVRAKNO"
-                    FisTipNoAlanı = "CARFTNO"
+                    FisTipNoAlani = "CARFTNO"
                 Case IEnum.Moduller.Fatura
                     TabloAdi = "FATFISTIP"
                     SiraNoAlani = "FATFTEVRAKNO"
-                    FisTipNoAlanı = "FATFTNO"
+                    FisTipNoAlani = "FATFTNO"
                 Case IEnum.Moduller.Muhasebe
                     TabloAdi = "MUHFISTIP"
                     SiraNoAlani = "MUHFTEVRAKNO"
-                    FisTipNoAlanı = "MUHFTNO"
+                    FisTipNoAlani = "MUHFTNO"
                 Case IEnum.Moduller.Irsaliye
                     TabloAdi = "IRSFISTIP"
                     SiraNoAlani = "IRSFTEVRAKNO"
-                    FisTipNoAlanı = "IRSFTNO"
+                    FisTipNoAlani = "IRSFTNO"
                 Case IEnum.Moduller.Siparis
                     TabloAdi = "SIPFISTIP"
                     SiraNoAlani = "SIPFTEVRAKNO"
-                    FisTipNoAlanı = "SIPFTNO"
+                    FisTipNoAlani = "SIPFTNO"
                 Case IEnum.Moduller.CekSenet
             End Select
             ' The evrak number is the prefix plus the number zero-padded to HANEBOY digits. For
@@ -163,14 +163,14 @@ Public Class DaldefenIGeneral
             ' negative count returns NULL.
             Kmt.CommandText = "DECLARE @ONTAKI VARCHAR(40),@NO INT,@HANEBOY INT" & vbCrLf &
                               "select @ONTAKI=EVRONTAKI,@NO=EVRNO,@HANEBOY=EVRHANEBOY from " & Sirket & "..EVRAKNO" & vbCrLf &
-                              "where EVRNOMODUL='" & Modul & "' AND EVRSIRANO=(SELECT " & SiraNoAlani & " FROM " & Sirket & ".." & TabloAdi & " WHERE " & FisTipNoAlanı & "='" & FisTipNo & "')" & vbCrLf &
+                              "where EVRNOMODUL='" & Modul & "' AND EVRSIRANO=(SELECT " & SiraNoAlani & " FROM " & Sirket & ".." & TabloAdi & " WHERE " & FisTipNoAlani & "='" & FisTipNo & "')" & vbCrLf &
                               "SELECT ISNULL( @ONTAKI + REPLICATE('0',  @HANEBOY- LEN(@NO))+CAST(@NO AS varchar),'')"
             Dim EvrForm As String = Kmt.ExecuteScalar
             ' The counter moves on only after the formatted value has been read. The caller
             ' therefore receives the number as it stood before this increment. Both statements run
             ' on Kmt, so they share whatever transaction the caller has put on it.
             Kmt.CommandText = "UPDATE " & Sirket & "..EVRAKNO SET EVRNO=EVRNO+1 WHERE EVRNOMODUL='" & Modul & "' AND " & vbCrLf &
-                              "EVRSIRANO=(SELECT " & SiraNoAlani & " FROM " & Sirket & ".." & TabloAdi & " WHERE " & FisTipNoAlanı & "='" & FisTipNo & "')"
+                              "EVRSIRANO=(SELECT " & SiraNoAlani & " FROM " & Sirket & ".." & TabloAdi & " WHERE " & FisTipNoAlani & "='" & FisTipNo & "')"
             Kmt.ExecuteNonQuery()
             Return EvrForm
         Catch ex As Exception
@@ -227,13 +227,11 @@ Public Class DaldefenIGeneral
     Public Class GetEtaKontrol
         Public Shared Function Stok(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM STKKART WIH(NOLOCK) WHERE STKKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
+                Dim Kayit As Integer = Kmt.ExecuteScalar
                 ' Exactly one row means the code exists. Zero rows, or duplicate rows for the same
                 ' code, both return False.
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -241,11 +239,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Hizmet(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM HIZMET WIH(NOLOCK) WHERE HIZKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -253,11 +249,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Depo(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM DEPO WIH(NOLOCK) WHERE DEPKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -265,11 +259,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Parti(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM PARTI WIH(NOLOCK) WHERE PARTIKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -277,11 +269,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Cari(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM CARKART WIH(NOLOCK) WHERE CARKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -289,11 +279,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Potansiyel(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM SATKART WIH(NOLOCK) WHERE SATKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -306,11 +294,9 @@ Public Class DaldefenIGeneral
         ''' </summary>
         Public Shared Function NitelikliMi(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM SATKART WIH(NOLOCK) WHERE SATKOD='" & Replace(Kod, "'", "''") & "' and SATOZELKARTNO=''"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = False Else Sonuc = True
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit <> 1
             Catch ex As Exception
                 Throw
             End Try
@@ -318,11 +304,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Muhasebe(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM MUHHESAP WIH(NOLOCK) WHERE MUHKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -330,11 +314,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Kasa(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM KASA WIH(NOLOCK) WHERE KASKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -342,11 +324,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function Banka(ByVal Kod As String, ByVal Kmt As SqlCommand) As Boolean
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM BANKHESAP WIH(NOLOCK) WHERE BANHESKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -358,12 +338,10 @@ Public Class DaldefenIGeneral
         ''' </summary>
         Public Shared Function OzelKod(ByVal Kod As String, ByVal Modul As IEnum.Moduller, ByVal Konu As Integer, ByVal kmt As SqlCommand)
             Try
-                Dim Sonuc As Boolean = False
                 kmt.CommandText = "SELECT count(*) FROM OZELKOD WIH(NOLOCK) WHERE OZKODMODUL='" & Modul & "'" &
                                   " AND OZKODKONU='" & Konu & "' AND	OZKODKODU='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -371,11 +349,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function SaticiKarti(ByVal Kod As String, ByVal Kmt As SqlCommand)
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM SATPLSKART WIH(NOLOCK) WHERE SATPLSKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
@@ -383,11 +359,9 @@ Public Class DaldefenIGeneral
 
         Public Shared Function MasrafMerkezi(ByVal Kod As String, ByVal Kmt As SqlCommand)
             Try
-                Dim Sonuc As Boolean = False
                 Kmt.CommandText = "SELECT count(*) FROM MASRAF WIH(NOLOCK) WHERE MASKOD='" & Replace(Kod, "'", "''") & "'"
-                Dim Kayit As Integer = Kmt.ExecuteScalar.ToString
-                If Kayit = 1 Then Sonuc = True Else Sonuc = False
-                Return Sonuc
+                Dim Kayit As Integer = Kmt.ExecuteScalar
+                Return Kayit = 1
             Catch ex As Exception
                 Throw
             End Try
