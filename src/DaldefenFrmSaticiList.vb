@@ -28,9 +28,9 @@ Public Class DaldefenFrmSaticiList
     Sub listele()
         Try
             Dim cmd As New SqlCommand
-            ' A state of 1 means open; the shared connection is closed first because every
-            ' keystroke in txtara reruns this query.
-            If Baglan.State = 1 Then Baglan.Close()
+            ' The form's connection is closed first because every keystroke in txtara reruns
+            ' this query.
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             cmd.Connection = Baglan
             cmd.CommandText = "select SATPLSKOD,SATPLSUNVAN from SATPLSKART WITH(NOLOCK) WHERE SATPLSKOD + ' ' + SATPLSUNVAN LIKE '%' + @ara + '%'
@@ -42,9 +42,9 @@ order by SATPLSKOD"
             Dim dt As New DataTable
             da.Fill(dt)
             GridControl1.DataSource = dt
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
-            If Baglan.State = 1 Then Baglan.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub

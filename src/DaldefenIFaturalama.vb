@@ -60,8 +60,6 @@ Public Class DaldefenIFaturalama
                         End If
                         Return False
                     Else
-                        Dim Test As DateTime = Nothing
-
                         ' The reader must be closed before the next ExecuteReader on this
                         ' connection, or the next pass through the loop fails.
                         Dr_.Close()
