@@ -27,7 +27,7 @@ Public Class DaldefenFrmFaturalasma
         SatinAlma = 43
     End Enum
     Private References As List(Of Integer)
-    Private SirKet As String
+    Private Sirket As String
 
     Private Baglan As SqlConnection
     Private FisTable As New DataTable
@@ -54,7 +54,7 @@ Public Class DaldefenFrmFaturalasma
 
         ' InitializeComponent() çağrısından sonra başlangıç işlemlerini ekleyin.
         References = _references
-        SirKet = _Sirket
+        Sirket = _Sirket
         ' A new connection is built from the caller's connection string. Opening, closing and the
         ' transaction here therefore never touch the caller's connection.
         Baglan = New SqlConnection(Connection.ConnectionString)
@@ -136,11 +136,11 @@ Public Class DaldefenFrmFaturalasma
             If FisTable.Rows.Count = 0 Then Msg.Mesaj("Faturalaşacak Kayıt Bulunamadı ...", True) : Kapat = True : Exit Sub
             ' The first row sets the customer and the in/out direction that every other row must
             ' match. A single mismatch aborts the whole form rather than skipping that row.
-            Dim Carb As String = FisTable(0)(CarField)
+            Dim CarKod As String = FisTable(0)(CarField)
             Tip = FisTable(0)(EFlagField)
             Dim Toplam As Decimal
             For i = 0 To FisTable.Rows.Count - 1
-                If Carb.Trim <> FisTable(i)(CarField).ToString.Trim Then
+                If CarKod.Trim <> FisTable(i)(CarField).ToString.Trim Then
                     Msg.Mesaj("Carileri Farklı Fiş Seçimi Yapılmış ...", True) : Kapat = True : Exit Sub
                 End If
                 If Tip <> FisTable(i)(EFlagField).ToString.Trim Then
@@ -166,14 +166,14 @@ Public Class DaldefenFrmFaturalasma
             txtAciklama.Text = FisTable(0)(Acklm1Field)
             txtAciklama2.Text = FisTable(0)(Acklm2Field)
             txtAciklama3.Text = FisTable(0)(Acklm3Field)
-            txtCarKod.Text = Carb
+            txtCarKod.Text = CarKod
 
 
             '--------Cari Bilgileri--------------
             cmd.CommandText = "select * FROM CARKART WHERE CARKOD=@CarKod"
             ' The @CarKod parameter stays on the command and is reused by the KIMLIKLER query
             ' below.
-            cmd.Parameters.AddWithValue("@CarKod", Carb)
+            cmd.Parameters.AddWithValue("@CarKod", CarKod)
             dr = cmd.ExecuteReader
             If dr.Read Then
                 txtCarUnvan.Text = dr("CARUNVAN").ToString.Trim
@@ -212,7 +212,7 @@ Public Class DaldefenFrmFaturalasma
 
             Else
                 dr.Close()
-                Msg.Mesaj(Carb & " Nolu Cari Kart Bulunamadı ...", True) : Kapat = True : Exit Sub
+                Msg.Mesaj(CarKod & " Nolu Cari Kart Bulunamadı ...", True) : Kapat = True : Exit Sub
             End If
             ' The lookups get their data sources after EditValue is set. The preset ids show their
             ' names once the sources are bound.
@@ -288,10 +288,9 @@ Public Class DaldefenFrmFaturalasma
             Try
                 ' The invoice writer receives the same command object, which already carries the
                 ' transaction.
-                Dim efat As New DaldefenIEtaInsert(cmd, SirKet, MasterName, KulKod)
-                Dim FaturaModels As New List(Of FaturaModel)
-                Dim FaturaHarcets As New List(Of FaturaHareket)
-                Dim FaturaResult As New List(Of FaturaResult)
+                Dim efat As New DaldefenIEtaInsert(cmd, Sirket, MasterName, KulKod)
+                Dim FaturaHareketler As New List(Of FaturaHareket)
+                Dim FaturaResults As New List(Of FaturaResult)
                 ' HarTable collects lines from every reference, emptied first so that a save
                 ' after a failed one does not repeat them. Lines are grouped per order, so the
                 ' same product in two orders stays as two invoice lines.
@@ -398,81 +397,78 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                             IrsHare.DovKur = HR("IRSHARDOVKUR").ToString
                             IrsHare.DovTur = HR("IRSHARDOVTUR").ToString
                             IrsHare.DovTutar = HR("IRSHARDOVTUTAR").ToString
-                            FaturaHarcets.Add(IrsHare)
+                            FaturaHareketler.Add(IrsHare)
                         Case FatModul.Siparis
-                            Dim FActHare As New FaturaHareket
-                            FActHare.KodTipi = HR("SIPHARKODTIP").ToString
-                            FActHare.UrunKod = HR("SIPHARSTKKOD").ToString
-                            FActHare.UrunCinsi = HR("SIPHARSTKCINS").ToString
-                            FActHare.UrunBirim = HR("SIPHARSTKBRM").ToString
-                            FActHare.Miktar = HR("SIPHARMIKTAR").ToString
-                            FActHare.Miktar2 = HR("SIPHARMIKTAR2").ToString
-                            FActHare.Miktar3 = HR("SIPHARMIKTAR3").ToString
-                            FActHare.Miktar4 = HR("SIPHARMIKTAR4").ToString
-                            FActHare.Miktar5 = HR("SIPHARMIKTAR5").ToString
-                            FActHare.Fiyat = HR("SIPHARFIYAT").ToString
-                            FActHare.Aciklama = HR("SIPHARACIKLAMA").ToString
-                            FActHare.Aciklama1 = HR("SIPHARACIKLAMA1").ToString
-                            FActHare.Aciklama2 = HR("SIPHARACIKLAMA2").ToString
-                            FActHare.Aciklama3 = HR("SIPHARACIKLAMA3").ToString
-                            FActHare.BarKod = HR("SIPHARBARKOD").ToString
-                            FActHare.BenzerKod = HR("SIPHARBENZERKOD").ToString
-                            FActHare.OzdesKod = HR("SIPHAROZDESKOD").ToString
-                            FActHare.OzKod = HR("SIPHAROZKOD").ToString
-                            FActHare.DepoKod = HR("SIPHARDEPOKOD").ToString
-                            FActHare.PartiNo = HR("SIPHARPARTINO").ToString
-                            FActHare.DovKod = HR("SIPHARDOVKOD").ToString
-                            FActHare.KdvYuz = HR("SIPHARKDVYUZ").ToString
-                            FActHare.MasMer = HR("SIPHARMASMER").ToString
-                            FActHare.IskYuz1 = HR("SIPHARISKYUZ1").ToString
-                            FActHare.IskYuz2 = HR("SIPHARISKYUZ2").ToString
-                            FActHare.IskYuz3 = HR("SIPHARISKYUZ3").ToString
-                            FActHare.IskYuz4 = HR("SIPHARISKYUZ4").ToString
-                            FActHare.IskYuz5 = HR("SIPHARISKYUZ5").ToString
-                            FActHare.FiyTip = HR("SIPHARFIYTIP").ToString
-                            FActHare.EbatAgirlik = HR("SIPHAREBTAGR").ToString
-                            FActHare.EbatBoy = HR("SIPHAREBTBOY").ToString
-                            FActHare.EbatEn = HR("SIPHAREBTEN").ToString
-                            FActHare.EbatHacim = HR("SIPHAREBTHCM").ToString
-                            FActHare.EbatYuk = HR("SIPHAREBTYUK").ToString
-                            FActHare.TerminTar = HR("SIPHARTERMINTAR").ToString
-                            FActHare.KdvMatrahi = HR("SIPHARKDVMATRAH").ToString
-                            FActHare.KdvTutari = HR("SIPHARKDVTUTAR").ToString
-                            FActHare.ToplamInd = HR("SIPHARTOPLAMIND").ToString
-                            FActHare.ToplamTutar = HR("SIPHARTUTAR").ToString
-                            FActHare.DovFiyat = HR("SIPHARDOVFIYAT").ToString
-                            FActHare.DovKur = HR("SIPHARDOVKUR").ToString
-                            FActHare.DovTur = HR("SIPHARDOVTUR").ToString
-                            FActHare.DovTutar = HR("SIPHARDOVTUTAR").ToString
-                            FaturaHarcets.Add(FActHare)
+                            Dim SipHare As New FaturaHareket
+                            SipHare.KodTipi = HR("SIPHARKODTIP").ToString
+                            SipHare.UrunKod = HR("SIPHARSTKKOD").ToString
+                            SipHare.UrunCinsi = HR("SIPHARSTKCINS").ToString
+                            SipHare.UrunBirim = HR("SIPHARSTKBRM").ToString
+                            SipHare.Miktar = HR("SIPHARMIKTAR").ToString
+                            SipHare.Miktar2 = HR("SIPHARMIKTAR2").ToString
+                            SipHare.Miktar3 = HR("SIPHARMIKTAR3").ToString
+                            SipHare.Miktar4 = HR("SIPHARMIKTAR4").ToString
+                            SipHare.Miktar5 = HR("SIPHARMIKTAR5").ToString
+                            SipHare.Fiyat = HR("SIPHARFIYAT").ToString
+                            SipHare.Aciklama = HR("SIPHARACIKLAMA").ToString
+                            SipHare.Aciklama1 = HR("SIPHARACIKLAMA1").ToString
+                            SipHare.Aciklama2 = HR("SIPHARACIKLAMA2").ToString
+                            SipHare.Aciklama3 = HR("SIPHARACIKLAMA3").ToString
+                            SipHare.BarKod = HR("SIPHARBARKOD").ToString
+                            SipHare.BenzerKod = HR("SIPHARBENZERKOD").ToString
+                            SipHare.OzdesKod = HR("SIPHAROZDESKOD").ToString
+                            SipHare.OzKod = HR("SIPHAROZKOD").ToString
+                            SipHare.DepoKod = HR("SIPHARDEPOKOD").ToString
+                            SipHare.PartiNo = HR("SIPHARPARTINO").ToString
+                            SipHare.DovKod = HR("SIPHARDOVKOD").ToString
+                            SipHare.KdvYuz = HR("SIPHARKDVYUZ").ToString
+                            SipHare.MasMer = HR("SIPHARMASMER").ToString
+                            SipHare.IskYuz1 = HR("SIPHARISKYUZ1").ToString
+                            SipHare.IskYuz2 = HR("SIPHARISKYUZ2").ToString
+                            SipHare.IskYuz3 = HR("SIPHARISKYUZ3").ToString
+                            SipHare.IskYuz4 = HR("SIPHARISKYUZ4").ToString
+                            SipHare.IskYuz5 = HR("SIPHARISKYUZ5").ToString
+                            SipHare.FiyTip = HR("SIPHARFIYTIP").ToString
+                            SipHare.EbatAgirlik = HR("SIPHAREBTAGR").ToString
+                            SipHare.EbatBoy = HR("SIPHAREBTBOY").ToString
+                            SipHare.EbatEn = HR("SIPHAREBTEN").ToString
+                            SipHare.EbatHacim = HR("SIPHAREBTHCM").ToString
+                            SipHare.EbatYuk = HR("SIPHAREBTYUK").ToString
+                            SipHare.TerminTar = HR("SIPHARTERMINTAR").ToString
+                            SipHare.KdvMatrahi = HR("SIPHARKDVMATRAH").ToString
+                            SipHare.KdvTutari = HR("SIPHARKDVTUTAR").ToString
+                            SipHare.ToplamInd = HR("SIPHARTOPLAMIND").ToString
+                            SipHare.ToplamTutar = HR("SIPHARTUTAR").ToString
+                            SipHare.DovFiyat = HR("SIPHARDOVFIYAT").ToString
+                            SipHare.DovKur = HR("SIPHARDOVKUR").ToString
+                            SipHare.DovTur = HR("SIPHARDOVTUR").ToString
+                            SipHare.DovTutar = HR("SIPHARDOVTUTAR").ToString
+                            FaturaHareketler.Add(SipHare)
                     End Select
                 Next
 
-                Dim HAD As String = ""
-                Dim IAD1 As String = ""
-                Dim IAD2 As String = ""
-                Dim IAD3 As String = ""
-                Dim PSL As String = ""
-                Dim ILC As String = ""
-                Dim UKS As String = ""
-                Dim IYR As String = ""
-                Dim ANADEP As String = ""
-                Dim PAR As String = ""
-                Dim KDVD As Boolean = False
-                Dim SEV As Integer = 0
-                Dim MSMR As String = ""
-                Dim SAT As String = ""
-                Dim HAJ As String = ""
-                Dim ONA As String = ""
-                Dim KON As String = ""
-                Dim IHA As String = ""
-                Dim IONA As String = ""
-                Dim IKON As String = ""
-                Dim IHTAR As Date = Nothing
-                Dim IOTAR As String = Nothing
-                Dim IKTAR As String = Nothing
-                Dim DVK As String = ""
-                Dim DVT As String = ""
+                Dim AdresNo As String = ""
+                Dim Adres1 As String = ""
+                Dim Adres2 As String = ""
+                Dim Adres3 As String = ""
+                Dim Il As String = ""
+                Dim Ilce As String = ""
+                Dim Ulke As String = ""
+                Dim IsyeriKodu As String = ""
+                Dim AnaDepo As String = ""
+                Dim PartiKodu As String = ""
+                Dim KdvDahil As Boolean = False
+                Dim SevNo As Integer = 0
+                Dim MasMer As String = ""
+                Dim SatKod As String = ""
+                Dim OnayKod As String = ""
+                Dim KontKod As String = ""
+                Dim HazKod As String = ""
+                Dim HazTar As Date = Nothing
+                Dim OnayTar As Date = Nothing
+                Dim KontTar As Date = Nothing
+                Dim DovKod As String = ""
+                Dim DovTur As String = ""
                 Select Case Modul
                     Case FatModul.SatinAlma
 
@@ -482,35 +478,31 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                         cmd.CommandText = "select * from SIPFIS WHERE SIPFISREFNO='" & References(0) & "'"
                         dr = cmd.ExecuteReader
                         If dr.Read Then
-                            HAD = dr("SIPFISADRESNO").ToString
-                            IAD1 = dr("SIPFISADRES1").ToString
-                            IAD2 = dr("SIPFISADRES2").ToString
-                            IAD3 = dr("SIPFISADRES3").ToString
-                            PSL = dr("SIPFISIL").ToString
-                            ILC = dr("SIPFISILCE").ToString
-                            UKS = dr("SIPFISULKE").ToString
-                            IYR = dr("SIPFISISYKOD").ToString
-                            ANADEP = dr("SIPFISANADEPO").ToString
+                            AdresNo = dr("SIPFISADRESNO").ToString
+                            Adres1 = dr("SIPFISADRES1").ToString
+                            Adres2 = dr("SIPFISADRES2").ToString
+                            Adres3 = dr("SIPFISADRES3").ToString
+                            Il = dr("SIPFISIL").ToString
+                            Ilce = dr("SIPFISILCE").ToString
+                            Ulke = dr("SIPFISULKE").ToString
+                            IsyeriKodu = dr("SIPFISISYKOD").ToString
+                            AnaDepo = dr("SIPFISANADEPO").ToString
                             ' Any value other than "0" counts as VAT included.
-                            KDVD = dr("SIPFISKDVDAHILFLAG").ToString <> "0"
-                            PAR = dr("SIPFISPARTIKOD").ToString
-                            SEV = dr("SIPFISSEVNO").ToString
-                            MSMR = dr("SIPFISMASMER").ToString
-                            SAT = dr("SIPFISSATKOD").ToString
-                            HAJ = dr("SIPFISHAZKOD").ToString
-                            ONA = dr("SIPFISONAYKOD").ToString
-                            KON = dr("SIPFISKONTKOD").ToString
+                            KdvDahil = dr("SIPFISKDVDAHILFLAG").ToString <> "0"
+                            PartiKodu = dr("SIPFISPARTIKOD").ToString
+                            SevNo = dr("SIPFISSEVNO").ToString
+                            MasMer = dr("SIPFISMASMER").ToString
+                            SatKod = dr("SIPFISSATKOD").ToString
+                            HazKod = dr("SIPFISHAZKOD").ToString
+                            OnayKod = dr("SIPFISONAYKOD").ToString
+                            KontKod = dr("SIPFISKONTKOD").ToString
 
-                            IHA = dr("SIPFISHAZKOD").ToString
-                            IONA = dr("SIPFISONAYKOD").ToString
-                            IKON = dr("SIPFISKONTKOD").ToString
+                            HazTar = dr("SIPFISHAZTAR").ToString
+                            KontTar = CDate(dr("SIPFISKONTTAR").ToString)
+                            OnayTar = CDate(dr("SIPFISONAYTAR").ToString)
 
-                            IHTAR = dr("SIPFISHAZTAR").ToString
-                            IKTAR = CDate(dr("SIPFISKONTTAR").ToString)
-                            IOTAR = CDate(dr("SIPFISONAYTAR").ToString)
-
-                            DVK = dr("SIPFISDOVKOD").ToString
-                            DVT = dr("SIPFISDOVTUR").ToString
+                            DovKod = dr("SIPFISDOVKOD").ToString
+                            DovTur = dr("SIPFISDOVTUR").ToString
                             dr.Close()
                         Else
                             dr.Close()
@@ -522,34 +514,30 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                         cmd.Parameters.AddWithValue("@IRSFISREFNO", References(0))
                         dr = cmd.ExecuteReader
                         If dr.Read Then
-                            HAD = dr("IRSFISADRESNO").ToString
-                            IAD1 = dr("IRSFISADRES1").ToString
-                            IAD2 = dr("IRSFISADRES2").ToString
-                            IAD3 = dr("IRSFISADRES3").ToString
-                            PSL = dr("IRSFISIL").ToString
-                            ILC = dr("IRSFISILCE").ToString
-                            UKS = dr("IRSFISULKE").ToString
-                            IYR = dr("IRSFISISYKOD").ToString
-                            ANADEP = dr("IRSFISANADEPO").ToString
-                            KDVD = dr("IRSFISKDVDAHILFLAG").ToString <> "0"
-                            PAR = dr("IRSFISPARTIKOD").ToString
-                            SEV = dr("IRSFISSEVNO").ToString
-                            MSMR = dr("IRSFISMASMER").ToString
-                            SAT = dr("IRSFISSATKOD").ToString
-                            HAJ = dr("IRSFISHAZKOD").ToString
-                            ONA = dr("IRSFISONAYKOD").ToString
-                            KON = dr("IRSFISKONTKOD").ToString
+                            AdresNo = dr("IRSFISADRESNO").ToString
+                            Adres1 = dr("IRSFISADRES1").ToString
+                            Adres2 = dr("IRSFISADRES2").ToString
+                            Adres3 = dr("IRSFISADRES3").ToString
+                            Il = dr("IRSFISIL").ToString
+                            Ilce = dr("IRSFISILCE").ToString
+                            Ulke = dr("IRSFISULKE").ToString
+                            IsyeriKodu = dr("IRSFISISYKOD").ToString
+                            AnaDepo = dr("IRSFISANADEPO").ToString
+                            KdvDahil = dr("IRSFISKDVDAHILFLAG").ToString <> "0"
+                            PartiKodu = dr("IRSFISPARTIKOD").ToString
+                            SevNo = dr("IRSFISSEVNO").ToString
+                            MasMer = dr("IRSFISMASMER").ToString
+                            SatKod = dr("IRSFISSATKOD").ToString
+                            HazKod = dr("IRSFISHAZKOD").ToString
+                            OnayKod = dr("IRSFISONAYKOD").ToString
+                            KontKod = dr("IRSFISKONTKOD").ToString
 
-                            IHA = dr("IRSFISHAZKOD").ToString
-                            IONA = dr("IRSFISONAYKOD").ToString
-                            IKON = dr("IRSFISKONTKOD").ToString
+                            HazTar = dr("IRSFISHAZTAR").ToString
+                            KontTar = CDate(dr("IRSFISKONTTAR").ToString)
+                            OnayTar = CDate(dr("IRSFISONAYTAR").ToString)
 
-                            IHTAR = dr("IRSFISHAZTAR").ToString
-                            IKTAR = CDate(dr("IRSFISKONTTAR").ToString)
-                            IOTAR = CDate(dr("IRSFISONAYTAR").ToString)
-
-                            DVK = dr("IRSFISDOVKOD").ToString
-                            DVT = dr("IRSFISDOVTUR").ToString
+                            DovKod = dr("IRSFISDOVKOD").ToString
+                            DovTur = dr("IRSFISDOVTUR").ToString
                         End If
                         dr.Close()
                         cmd.Parameters.Clear()
@@ -577,45 +565,45 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                 Master.FisTipi = txtFatFisTip.Text.Trim
                 Master.Kaynak = Modul
                 Master.GcFlag = Tip
-                Master.Hareket = FaturaHarcets
-                Master.Adres1 = IAD1
-                Master.Adres2 = IAD2
-                Master.Adres3 = IAD3
-                Master.Il = PSL
-                Master.Ilce = ILC
-                Master.Ulke = UKS
-                Master.AdresTipi = HAD
+                Master.Hareket = FaturaHareketler
+                Master.Adres1 = Adres1
+                Master.Adres2 = Adres2
+                Master.Adres3 = Adres3
+                Master.Il = Il
+                Master.Ilce = Ilce
+                Master.Ulke = Ulke
+                Master.AdresTipi = AdresNo
                 Master.BelgeTipi = txtBelgeTipi.EditValue.ToString
-                Master.IsyeriKodu = IYR
-                Master.DepoKodu = ANADEP
-                Master.SeviyeNo = SEV
+                Master.IsyeriKodu = IsyeriKodu
+                Master.DepoKodu = AnaDepo
+                Master.SeviyeNo = SevNo
                 Master.RefNo = 0
                 Master.PostaKodu = ""
-                Master.PartiKodu = PAR
+                Master.PartiKodu = PartiKodu
                 Master.IrsaliyeNo = ""
                 Master.KapaliFatura = IEnum.EtaFlag.Hayir
-                Master.KdvDahilFlag = KDVD
+                Master.KdvDahilFlag = KdvDahil
                 ' The header VAT rate is fixed at 20. Line rates come from SIPHARKDVYUZ.
                 Master.KdvYuz = 20
-                Master.MasMer = MSMR
+                Master.MasMer = MasMer
                 Master.OdemeKodu = ""
-                Master.SaticiKodu = SAT
+                Master.SaticiKodu = SatKod
                 Master.IrsaliyeTar = Nothing
                 '-----------------------------------------
-                Master.HazKod = IHA
-                Master.KontKod = KON
-                Master.HazNot = IHA
-                Master.HazTar = IHTAR
-                Master.KontNot = IKON
-                Master.OnayTar = IOTAR
-                Master.OnayKod = ONA
-                Master.KontTar = IKTAR
-                Master.OnayNot = IONA
+                Master.HazKod = HazKod
+                Master.KontKod = KontKod
+                Master.HazNot = HazKod
+                Master.HazTar = HazTar
+                Master.KontNot = KontKod
+                Master.OnayTar = OnayTar
+                Master.OnayKod = OnayKod
+                Master.KontTar = KontTar
+                Master.OnayNot = OnayKod
 
                 '--------------------------
                 Master.DovGenToplam = 0
-                Master.DovKod = DVK
-                Master.DovTur = DVT
+                Master.DovKod = DovKod
+                Master.DovTur = DovTur
                 ' The currency date is the invoice date as text in the current culture's format.
                 Master.DovTar = txtTarih.EditValue.ToString
                 Master.DovKur = 0
@@ -627,10 +615,9 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                 ' The invoice time is the moment of saving, formatted like "14:05", not the
                 ' invoice date's time.
                 Master.Saat = Now.ToString("HH:mm")
-                FaturaModels.Add(Master)
-                ' Only one invoice is created, so FaturaResult(0) is its result. Its RefNo is
+                ' Only one invoice is created, so FaturaResults(0) is its result. Its RefNo is
                 ' written to the orders and shown to the user.
-                FaturaResult.Add(efat.FaturaFisi(Master))
+                FaturaResults.Add(efat.FaturaFisi(Master))
 
 
                 ' Each selected order, or delivery note, is marked with the new invoice reference
@@ -639,13 +626,13 @@ group by SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHARSTKBRM,SIPHARACIKLAMA,SIP
                     If Modul = FatModul.Irsaliye Then
                         cmd.CommandText = "UPDATE IRSFIS SET IRSFISFATFLAG=1,IRSFISFATREFNO=@FATREFNO,IRSFISFATTAR=@FATTAR WHERE IRSFISREFNO=@IRSFISREFNO"
                         cmd.Parameters.Clear()
-                        cmd.Parameters.AddWithValue("@FATREFNO", FaturaResult(0).RefNo)
+                        cmd.Parameters.AddWithValue("@FATREFNO", FaturaResults(0).RefNo)
                         cmd.Parameters.AddWithValue("@FATTAR", CDate(txtTarih.EditValue).ToString("yyyyMMdd"))
                         cmd.Parameters.AddWithValue("@IRSFISREFNO", i)
                         cmd.ExecuteNonQuery()
                         Continue For
                     End If
-                    cmd.CommandText = "UPDATE SIPFIS SET SIPFISFATFLAG=1,SIPFISFATREFNO='" & FaturaResult(0).RefNo.ToString & "',
+                    cmd.CommandText = "UPDATE SIPFIS SET SIPFISFATFLAG=1,SIPFISFATREFNO='" & FaturaResults(0).RefNo.ToString & "',
 SIPFISFATTAR='" & CDate(txtTarih.EditValue).ToString("yyyyMMdd") & "'
 WHERE SIPFISREFNO='" & i & "'"
                     cmd.ExecuteNonQuery()
@@ -653,7 +640,7 @@ WHERE SIPFISREFNO='" & i & "'"
 
                 ' Commit runs only after every order update has succeeded.
                 trn.Commit()
-                Msg.Mesaj("Fat.Ref.No:" & FaturaResult(0).RefNo.ToString & vbCrLf & vbCrLf & "Fatura No:" & FaturaResult(0).Evrakno.ToString & vbCrLf & vbCrLf & "Faturalama İşlemi Başarıyla Tamamlandı ...", False)
+                Msg.Mesaj("Fat.Ref.No:" & FaturaResults(0).RefNo.ToString & vbCrLf & vbCrLf & "Fatura No:" & FaturaResults(0).Evrakno.ToString & vbCrLf & vbCrLf & "Faturalama İşlemi Başarıyla Tamamlandı ...", False)
                 ' Setting DialogResult closes the modal form and tells the caller that the invoice
                 ' was created.
                 DialogResult = DialogResult.OK
