@@ -24,7 +24,7 @@ Public Class DaldefenFrmIsyeriList
         End Try
     End Sub
     Dim Baglan As New SqlClient.SqlConnection(DaldefenIGeneral.Baglan.ConnectionString)
-    Private Sub frm_isyeri_kart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub DaldefenFrmIsyeriList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()

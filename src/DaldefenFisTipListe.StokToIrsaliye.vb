@@ -185,7 +185,7 @@ Partial Public Class DaldefenFisTipListe
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub Frmfistiptanim_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub DaldefenFisTipListe_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Try
 
             ' The tab headers are hidden so the user sees only the page chosen in the constructor

@@ -112,7 +112,7 @@ Partial Public Class DaldefenFisTipListe
     ''' Focus is set in Shown because a control only accepts focus once the form is visible; Shown
     ''' runs once, after the first display.
     ''' </summary>
-    Private Sub frmmodulfistipliste_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub DaldefenFisTipListe_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
             ' A module with no matching case leaves focus at the form's default.
             Select Case Mdl

@@ -11,7 +11,7 @@ Public Class DaldefenFrmKdvList
         oran = OranMi
     End Sub
 
-    Private Sub frm_depo_list_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DaldefenFrmKdvList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' NOLOCK can return uncommitted rows. The table is read from the master database named
             ' in MasterName.

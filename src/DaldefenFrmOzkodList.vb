@@ -17,7 +17,7 @@ Public Class DaldefenFrmOzkodList
         btn = fbtn
         master = fmaster
     End Sub
-    Private Sub frm_satici_list_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub DaldefenFrmOzkodList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
             XtraTabControl1.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
