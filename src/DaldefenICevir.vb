@@ -9,7 +9,7 @@ Public Class DaldefenICevir
     Public Function Rakam(ByVal Deger As String) As String
         Try
             If Deger = "" Then Deger = "0 "
-            Return Replace(Deger, ",", ".").ToString.Trim
+            Return Replace(Deger, ",", ".").Trim
         Catch ex As Exception
             Throw
         End Try
@@ -170,7 +170,7 @@ Public Class DaldefenICevir
                     ' payment row found adds one before it is written. With both payment kinds
                     ' present the lines are numbered 1, 2, 3; with only the 2002 row, that payment
                     ' becomes 2.
-                    Dim FatFisTipiOdeme As Integer = 1
+                    Dim OdemeSiraNo As Integer = 1
                     ' Only the first FATFISTOPLAM row with FFTKONU 2001 is used. A document
                     ' without such a row gets no line of this kind, and the reader is still
                     ' closed.
@@ -188,7 +188,7 @@ Public Class DaldefenICevir
                         Dim Tutar As Decimal = Reader.Item("FFTTUTAR").ToString
                         Reader.Close()
 
-                        FatFisTipiOdeme += 1
+                        OdemeSiraNo += 1
                         ' Payment line built from the same FATFIS row, with the FATFISTOPLAM
                         ' amount in TUTAR and ODENEN. Its direction is the opposite of the invoice
                         ' line: FATFISGCFLAG 1 stays 1, and anything else becomes 2. The label is
@@ -200,7 +200,7 @@ Public Class DaldefenICevir
                                           "CARHARMUHKOD,CARHARMASMER,CARHARIADEFLAG,CARHARKDVVADESI,CARHARKDVTUTAR,CARHARTOPREFNO," & vbCrLf &
                                           "CARHARDOVKUR,CARHARODENEN,CARHARKALAN,CARHARODEREFNO,CARHARODESIRANO,CARHARDISTIP,CARHARDISKOD)" & vbCrLf & vbCrLf &
                                           "SELECT FATFISTAR,'" & HedefRefNo & "' FATFISREFNO,'" & HedefFisTipi & "' FATFISTIPI,FATFISKAYONC,FATFISOZELFIS,FATFISKAYNAK,0 FATFISKARREFNO,0 FATFISMUHREFNO,FATFISCARKOD,FATFISCARUNVAN," & vbCrLf &
-                                          "'' FATFISCARKARSIKOD,'' FATFISCARKARSIUNVAN,'" & FatFisTipiOdeme & "' FATFISSIRANO,'" & OdemeTuru & "' FATFISISTIPNO,'" & If(OdemeTuru = 2, "NAKİT", "KREDİ KARTI") & "' FATFISISTIPKOD,FATFISEVRAKNO1,FATFISEVRAKNO1,CASE WHEN FATFISGCFLAG=1 THEN 1 ELSE 2 END FATFISGCFLAG," & vbCrLf &
+                                          "'' FATFISCARKARSIKOD,'' FATFISCARKARSIUNVAN,'" & OdemeSiraNo & "' FATFISSIRANO,'" & OdemeTuru & "' FATFISISTIPNO,'" & If(OdemeTuru = 2, "NAKİT", "KREDİ KARTI") & "' FATFISISTIPKOD,FATFISEVRAKNO1,FATFISEVRAKNO1,CASE WHEN FATFISGCFLAG=1 THEN 1 ELSE 2 END FATFISGCFLAG," & vbCrLf &
                                           "'" & Tutar.ToString.Replace(",", ".") & "' FATFISTUTAR," & vbCrLf &
                                           "FATFISDOVKOD,FATFISDOVTUR,FATFISGENDOVTOP FATFISDOVTUTAR,FATFISVADETAR,'' FATFISVALORTAR,'' FATFISOZKOD,0 FATFISCSKENDI,0 FATFISODENDI,FATFISACIKLAMA1,FATFISACIKLAMA2,FATFISACIKLAMA3," & vbCrLf &
                                           "''FATFISMUHKOD,FATFISMASMER,FATFISIADEFLAG,FATFISKDVVADETAR,FATFISKDVTUTARI,0 FATFISTOPREFNO," & vbCrLf &
@@ -222,7 +222,7 @@ Public Class DaldefenICevir
                         Dim Tutar As Decimal = Reader.Item("FFTTUTAR").ToString
                         Reader.Close()
 
-                        FatFisTipiOdeme += 1
+                        OdemeSiraNo += 1
                         ' Same layout as the 2001 payment line, but a type other than 2 is
                         ' labelled 'KREDİ'.
                         Kmt.CommandText = "INSERT INTO " & HedefSirket & "..CARHAR(CARHARTAR,CARHARREFNO,CARHARTIPI,CARHARKAYONC,CARHAROZELFIS,CARHARKAYNAK,CARHARKARREFNO,CARHARMUHREFNO,CARHARCARKOD,CARHARCARUNVAN," & vbCrLf &
@@ -231,7 +231,7 @@ Public Class DaldefenICevir
                                           "CARHARMUHKOD,CARHARMASMER,CARHARIADEFLAG,CARHARKDVVADESI,CARHARKDVTUTAR,CARHARTOPREFNO," & vbCrLf &
                                           "CARHARDOVKUR,CARHARODENEN,CARHARKALAN,CARHARODEREFNO,CARHARODESIRANO,CARHARDISTIP,CARHARDISKOD)" & vbCrLf & vbCrLf &
                                           "SELECT FATFISTAR,'" & HedefRefNo & "' FATFISREFNO,'" & HedefFisTipi & "' FATFISTIPI,FATFISKAYONC,FATFISOZELFIS,FATFISKAYNAK,0 FATFISKARREFNO,0 FATFISMUHREFNO,FATFISCARKOD,FATFISCARUNVAN," & vbCrLf &
-                                          "'' FATFISCARKARSIKOD,'' FATFISCARKARSIUNVAN,'" & FatFisTipiOdeme & "' FATFISSIRANO,'" & OdemeTuru & "' FATFISISTIPNO,'" & If(OdemeTuru = 2, "NAKİT", "KREDİ") & "' FATFISISTIPKOD,FATFISEVRAKNO1,FATFISEVRAKNO1,CASE WHEN FATFISGCFLAG=1 THEN 1 ELSE 2 END FATFISGCFLAG," & vbCrLf &
+                                          "'' FATFISCARKARSIKOD,'' FATFISCARKARSIUNVAN,'" & OdemeSiraNo & "' FATFISSIRANO,'" & OdemeTuru & "' FATFISISTIPNO,'" & If(OdemeTuru = 2, "NAKİT", "KREDİ") & "' FATFISISTIPKOD,FATFISEVRAKNO1,FATFISEVRAKNO1,CASE WHEN FATFISGCFLAG=1 THEN 1 ELSE 2 END FATFISGCFLAG," & vbCrLf &
                                           "'" & Tutar.ToString.Replace(",", ".") & "' FATFISTUTAR," & vbCrLf &
                                           "FATFISDOVKOD,FATFISDOVTUR,FATFISGENDOVTOP FATFISDOVTUTAR,FATFISVADETAR,'' FATFISVALORTAR,'' FATFISOZKOD,0 FATFISCSKENDI,0 FATFISODENDI,FATFISACIKLAMA1,FATFISACIKLAMA2,FATFISACIKLAMA3," & vbCrLf &
                                           "''FATFISMUHKOD,FATFISMASMER,FATFISIADEFLAG,FATFISKDVVADETAR,FATFISKDVTUTARI,0 FATFISTOPREFNO," & vbCrLf &
@@ -531,7 +531,7 @@ Public Class DaldefenICevir
                         Return KaynakRefNo
                     Else
                         Reader.Close()
-                        Throw New Exception("Banka Fişi Bulunamadı ..." & vbCrLf & Komut.CommandText.ToString)
+                        Throw New Exception("Banka Fişi Bulunamadı ..." & vbCrLf & Komut.CommandText)
                     End If
                 Catch ex As Exception
                     Throw

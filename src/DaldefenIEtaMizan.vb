@@ -209,19 +209,19 @@ WHERE CARHAROZELFIS=0 AND CARHARCARKOD=@CARKOD GROUP BY CARHARCARKOD) HAREKET ON
         Try
             SirKod = VeritabaniAdi(SirKod)
             ' A Nothing code throws here, before any SQL runs.
-            Dim TakipNoWord() As String = Kod.Split(" ")
+            Dim KodParcalari() As String = Kod.Split(" ")
             Dim MuhKod As String = ""
             ' Each pass adds one more space-separated part of the code. "100 01 001" therefore
             ' rebuilds the summaries of "100", then "100 01", then "100 01 001". Consecutive
             ' spaces give empty parts, which after trimming repeat the previous level once more.
-            For s = 0 To TakipNoWord.Length - 1
-                MuhKod += TakipNoWord(s) & " "
+            For s = 0 To KodParcalari.Length - 1
+                MuhKod += KodParcalari(s) & " "
                 ' The match is a plain LIKE prefix. The level "100" also takes in postings of any
                 ' code starting with "100", such as "1005", and %, _ or [ in a code act as
                 ' patterns. Rows are grouped per posted account but stored under the prefix, so
                 ' one month can hold several rows with the same MUHKOD. The INSERT has no column
                 ' list and relies on the table's column order.
-                Kmt.CommandText = "DECLARE @MUHKOD VARCHAR(50) SET  @MUHKOD='" & Replace(MuhKod.ToString.Trim, "'", "''") & "' 
+                Kmt.CommandText = "DECLARE @MUHKOD VARCHAR(50) SET  @MUHKOD='" & Replace(MuhKod.Trim, "'", "''") & "' 
 DELETE FROM " & SirKod & "..MUHMIZDEGER WHERE MUHKOD=@MUHKOD
 INSERT INTO " & SirKod & "..MUHMIZDEGER SELECT @MUHKOD AS MUHKOD, Year([MUHHARTAR]) AS MUHYIL, Month([MUHHARTAR]) AS MUHAY, 1 AS MUHRAKTIP,'' AS MUHDOVKOD, Sum(CASE WHEN [MUHHARBATIPI]=1 THEN [MUHHARTUTAR] ELSE 0 END ) AS MUHBORC, Sum(CASE WHEN [MUHHARBATIPI]=2 THEN [MUHHARTUTAR] ELSE 0 END) AS MUHALACAK
 FROM " & SirKod & "..MUHHAR WHERE MUHHARTUTAR<>0 GROUP BY MUHHAR.MUHHARMUHKOD, Year([MUHHARTAR]), Month([MUHHARTAR]) HAVING (((MUHHAR.MUHHARMUHKOD) LIKE @MUHKOD+'%'))

@@ -35,7 +35,7 @@ Public Class DaldefenIGeneral
         Try
             ' When SirketName is Nothing, the fis table's database defaults to the initial catalog
             ' of the command's connection.
-            Dim Sirket As String = If(IsNothing(SirketName), New SqlClient.SqlConnectionStringBuilder(Kmt.Connection.ConnectionString).InitialCatalog, SirketName.ToString) & ".."
+            Dim Sirket As String = If(IsNothing(SirketName), New SqlClient.SqlConnectionStringBuilder(Kmt.Connection.ConnectionString).InitialCatalog, SirketName) & ".."
             Dim AnaAlanAdi As String = ""
             Select Case Modul
                 Case IEnum.Moduller.Stok
