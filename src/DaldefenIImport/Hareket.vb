@@ -123,8 +123,8 @@ Public Class Hareket
         End Try
     End Sub
     ''' <summary>
-    ''' Inserts one CARHAR row through the caller's Kmt. Unlike Stok and Kasa, both CARHARVADETAR
-    ''' and CARHARVALORTAR are always formatted, so an unset Date reaches the server as 00010101.
+    ''' Inserts one CARHAR row through the caller's Kmt. As in Stok and Kasa, an unset (year 1)
+    ''' CARHARVADETAR or CARHARVALORTAR is sent as an empty string.
     ''' </summary>
     Public Sub Cari(CARHARTAR As Date, CARHARREFNO As Integer, CARHARTIPI As Integer, CARHARKAYONC As Integer,
                      CARHAROZELFIS As EtaFlag, CARHARKAYNAK As Moduller, CARHARKARREFNO As Integer,
@@ -175,9 +175,9 @@ Public Class Hareket
         End Try
     End Sub
     ''' <summary>
-    ''' Inserts one FATHAR row through the caller's Kmt. FATHARVADETAR is always formatted with no
-    ''' year check, so an unset Date is sent as 00010101. FATHARFIYTIP and FATHARTOPLAMMAS arrive as
-    ''' String here, while Stok takes its counterparts as Integer and Decimal.
+    ''' Inserts one FATHAR row through the caller's Kmt. An unset (year 1) FATHARVADETAR is sent as
+    ''' an empty string. FATHARFIYTIP and FATHARTOPLAMMAS arrive as String here, while Stok takes
+    ''' its counterparts as Integer and Decimal.
     ''' </summary>
     Public Sub Fatura(FATHARTAR As Date, FATHARREFNO As Integer, FATHARTIPI As Integer, FATHARGCFLAG As EtaGcFlag,
           FATHARKAYONC As Integer, FATHARIPTALFLAG As EtaFlag, FATHARKAYNAK As Moduller,
