@@ -152,7 +152,7 @@ Public Class DaldefenFrmFaturalasma
             If DefaultFisTip <> 0 Then
                 txtFatFisTip.Text = DefaultFisTip
             Else
-                If Tip = 2 Then
+                If Tip = IEnum.EtaGcFlag.Satis Then
                     txtFatFisTip.Text = 3
                 Else
                     txtFatFisTip.Text = 1

@@ -403,15 +403,15 @@ Public Class DaldefenIGeneral
                 If IfTVadeTar <> "" Or TamSayi1 <> 0 Or Aciklama1 <> "" Then
                     ' Decimal.ToString follows the current culture. The comma is replaced so SQL
                     ' Server always receives a dot decimal separator, for example "1234,50"
-                    ' becomes "1234.50". IFTKAYNAK is always written as 6, and IFTBASLIK is
-                    ' derived from Konu.
+                    ' becomes "1234.50". IFTKAYNAK is always the delivery-note module, and
+                    ' IFTBASLIK is derived from Konu.
                     Kmt.CommandText = "INSERT INTO " & Sirket & "..IRSFISTOPLAM(IFTTAR,IFTREFNO,IFTTIPI,IFTGCFLAG," & vbCrLf &
                               "IFTKAYONC,IFTIPTALFLAG,IFTKAYNAK,IFTIADEFLAG,IFTKDVDAHILFLAG,IFTCARKOD," & vbCrLf &
                               "IFTEVRAKNO1,IFTEVRAKNO2,IFTEVRAKNO3,IFTKONU,IFTBASLIK,IFTTUTAR,IFTONCELIK,IFTFORMUL," & vbCrLf &
                               "IFTMATRAH,IFTORAN,IFTKDVORAN,IFTDOVKOD,IFTDOVTUR,IFTDOVTUTAR,IFTVADETAR," & vbCrLf &
                               "IFTTAMSAYI1,IFTTAMSAYI2,IFTTAMSAYI3,IFTKOSUL,IFTACIKLAMA1,IFTEFATFLAG)" & vbCrLf &
                               "VALUES('" & Tarih.ToString("yyyyMMdd") & "','" & RefNo & "','" & FisTipi & "','" & GcFlag & "','" & KayOnc & "','" & IptalFlag & "'," & vbCrLf &
-                              "'" & 6 & "','" & IadeFlag & "','" & KdvDahil & "','" & Replace(CarKod, "'", "''") & "'," & vbCrLf &
+                              "'" & IEnum.Moduller.Irsaliye & "','" & IadeFlag & "','" & KdvDahil & "','" & Replace(CarKod, "'", "''") & "'," & vbCrLf &
                               "'" & Replace(EvrakNo1, "'", "''") & "','" & Replace(EvrakNo2, "'", "''") & "','" & Replace(EvrakNo3, "'", "''") & "','" & Konu & "','" & IEnum.GetIrsFisToplam.Baslik(Konu) & "','" & Tutar.ToString.Replace(",", ".") & "'," & vbCrLf &
                               "'" & Oncelik & "','" & Replace(Formul, "'", "''") & "','" & Matrah.ToString.Replace(",", ".") & "','" & Oran.ToString.Replace(",", ".") & "','" & KdvYuz.ToString.Replace(",", ".") & "'," & vbCrLf &
                               "'" & Replace(DovKod, "'", "''") & "','" & Replace(DovTur, "'", "''") & "','" & DovTutar.ToString.Replace(",", ".") & "','" & IfTVadeTar & "'," & vbCrLf &
